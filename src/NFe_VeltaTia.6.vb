@@ -511,7 +511,7 @@ Partial Public Class NFe_VeltaTia
             varRetangulo.Y = varRetangulo.Y + 20
         Next
 
-        FileIO.cFile.MKDirSub(path)
+        cFile.MKDirSub(path)
         vPDFDocNFCe.Save(path)
     End Sub
 

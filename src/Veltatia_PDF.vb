@@ -120,7 +120,7 @@ Partial Public Class Veltatia_PDF
     ''' </summary>
     Public Sub PDFLoad(ByVal varMap As String)
 
-        If IO.File.Exists(varMap) Then
+        If System.IO.File.Exists(varMap) Then
             varDocument = PdfReader.Open(varMap, PdfDocumentOpenMode.Modify)
             page = varDocument.Pages(varDocument.Pages.Count - 1)
             gfx = XGraphics.FromPdfPage(page)
@@ -296,6 +296,18 @@ Partial Public Class Veltatia_PDF
         Return PDFMeasureFont(varTexto, varFont, varWidth)
 
     End Function
+    ''' <summary>
+    ''' The largest size, from the font's own size down by half points, at which the text fits the
+    ''' width on one line.
+    ''' </summary>
+    Private Function PDFMeasureFont(ByVal text As String, ByVal font As XFont, ByVal width As Int32) As Double
+        If IsNothing(gfx) Then PDFNew()
+        Dim varSize As Double = font.Size
+        Do While varSize > 1 AndAlso gfx.MeasureString(text, New XFont(font.Name, varSize, font.Style)).Width > width
+            varSize -= 0.5
+        Loop
+        Return varSize
+    End Function
 
 
     ''' <summary>
@@ -398,7 +410,7 @@ Partial Public Class Veltatia_PDF
     End Sub
     Sub Imprime_Imagem(Optional ByVal varPatch As String = "", Optional ByVal varResizePerc As Integer = 0)
         If varPatch <> "" Then PDFImg._Path = varPatch
-        If IO.File.Exists(PDFImg._Path) Then
+        If System.IO.File.Exists(PDFImg._Path) Then
             Dim varImagem As XImage = XImage.FromFile(PDFImg._Path)
 
             ' Zero sizes are taken from the image's pixel size.
@@ -424,7 +436,7 @@ Partial Public Class Veltatia_PDF
     End Sub
     Sub Imprime_Imagem(Optional ByVal varPatch As String = "", Optional ByVal varRect As Rectangle = Nothing)
         If varPatch <> "" Then PDFImg._Path = varPatch
-        If IO.File.Exists(PDFImg._Path) Then
+        If System.IO.File.Exists(PDFImg._Path) Then
             Dim varImagem As XImage = XImage.FromFile(PDFImg._Path)
 
             ' Zero sizes are taken from the image's pixel size before the rectangle is built.

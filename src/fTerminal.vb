@@ -242,7 +242,7 @@ Public Class fTerminal
             varIdPay = Somente_Numero(prItem.IdPay, "")
             lblVencimento.Text = prItem.Vencimento
             Dim vAviso As Boolean = False
-            Dim vDias As Integer = DateDiff(DateInterval.Day, Date.Now, prItem.Vencimento) + 1
+            Dim vDias As Integer = DateDiff(DateInterval.Day, Date.Now, prItem.Vencimento.Value) + 1
             If vDias <= 3 Then
                 vAviso = True
                 lblVencendo.Text = "Vence em " & Format(vDias, "00") & " dias"
