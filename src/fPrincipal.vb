@@ -15,11 +15,6 @@ Public Class fPrincipal
 #End Region
 
 #Region "botões"
-    Private Sub fMe_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        lblStatus.Text = ""
-        btnMHome.PerformClick()
-    End Sub
-
     Private Sub btnFechar_Click(sender As Object, e As EventArgs) Handles btnFechar.Click
         Me.Close()
     End Sub

@@ -49,6 +49,7 @@ Module mBDRaldevel
         vgEmpresaDados.RegimeICMSST = "1"
 
         vgEmpresaCodigo = vRow("Codigo").ToString
+        vgEmpresaDados.CodigoLoja = vgEmpresaCodigo
     End Sub
 
     Class EmpresaDados
