@@ -1,0 +1,52 @@
+#!/usr/bin/env bash
+# bash build.sh test : MariaDB up with the schema, build, the web stand-in, all tests (xunit under Mono)
+# bash build.sh run  : MariaDB up with the schema, build, the web stand-in, the program under Mono
+set -euo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+PORT=18080
+
+carrega_banco() {  # $1 database, $2... schema files; made anew when $RECRIA is set
+  if [ -n "${RECRIA:-}" ]; then mariadb -e "DROP DATABASE IF EXISTS $1"; fi
+  if ! mariadb -e "USE $1" 2>/dev/null; then
+    mariadb -e "CREATE DATABASE $1 CHARACTER SET utf8mb4"
+    for f in "${@:2}"; do mariadb "$1" < "$f"; done
+  fi
+}
+
+banco() {
+  service mariadb start >/dev/null 2>&1 || service mysql start >/dev/null
+  grep -q "mysql.softhouse.example" /etc/hosts || echo "127.0.0.1 mysql.softhouse.example" >> /etc/hosts
+  carrega_banco veltatia src/Banco/veltatia.sql
+  carrega_banco gdmodelo2 src/Banco/veltatia.sql stubs/gdmodelo2.sql
+}
+
+standin() {
+  dotnet build stubs/WebStandIn -v q -nologo >/dev/null
+  if ! (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null; then
+    nohup mono stubs/WebStandIn/bin/Debug/net48/WebStandIn.exe $PORT > /tmp/webstandin.log 2>&1 &
+    for _ in $(seq 1 50); do (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.2; done
+  fi
+  export http_proxy=http://127.0.0.1:$PORT
+}
+
+case "${1:-test}" in
+  test)
+    banco
+    RECRIA=1 carrega_banco veltatia_teste src/Banco/veltatia.sql
+    mariadb -e "GRANT ALL PRIVILEGES ON veltatia_teste.* TO 'veltatia'@'localhost'; GRANT ALL PRIVILEGES ON veltatia_teste.* TO 'veltatia'@'%'"
+    dotnet build tests/TeltaLio.Tests -nologo -v q
+    standin
+    xvfb-run -a -s "-screen 0 1400x900x24" dotnet test tests/TeltaLio.Tests --no-build -nologo
+    ;;
+  run)
+    banco
+    dotnet build src -nologo -v q
+    standin
+    ini=src/bin/Debug/net48/Veltatia.ini
+    [ -f "$ini" ] || printf '[Veltatia]\nIPServidor=localhost\nBDCliente=veltatia\n' > "$ini"
+    cd src/bin/Debug/net48
+    if [ -n "${DISPLAY:-}" ]; then mono TeltaLio.exe; else xvfb-run -a -s "-screen 0 1400x900x24" mono TeltaLio.exe; fi
+    ;;
+  *) echo "usage: bash build.sh test|run" >&2; exit 2 ;;
+esac
