@@ -14,7 +14,13 @@ carrega_banco() {  # $1 database, $2... schema files; made anew when $RECRIA is 
   fi
 }
 
+maquina() {  # Mono's registry lacks Windows' MachineGuid, which identifies the terminal
+  local d=/etc/mono/registry/LocalMachine/software/microsoft/cryptography
+  [ -f $d/values.xml ] || { mkdir -p $d; printf '<values>\n<value name="MachineGuid" type="string">%s</value>\n</values>\n' "$(cat /etc/machine-id 2>/dev/null || hostname)" > $d/values.xml; }
+}
+
 banco() {
+  maquina
   service mariadb start >/dev/null 2>&1 || service mysql start >/dev/null
   grep -q "mysql.softhouse.example" /etc/hosts || echo "127.0.0.1 mysql.softhouse.example" >> /etc/hosts
   carrega_banco veltatia src/Banco/veltatia.sql

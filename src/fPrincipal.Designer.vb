@@ -265,8 +265,7 @@ Partial Class fPrincipal
         '
         'fPrincipal
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1280, 800)
         Me.Controls.Add(Me.pnlBody)
         Me.Controls.Add(Me.pnlMenuLFixo)
