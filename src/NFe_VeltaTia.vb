@@ -125,6 +125,10 @@ Partial Public Class NFe_VeltaTia
     Public Sub New()
         CrieNovaEstruturaClasses()
     End Sub
+
+    Shared Sub New()
+        cFontesPDF.Instala()
+    End Sub
     ''' <summary>
     ''' Every part and list is created here, so callers can fill and Add to them without null
     ''' checks.

@@ -12,6 +12,10 @@ Imports PdfSharp.Pdf.IO
 
 Partial Public Class Veltatia_PDF
 
+    Shared Sub New()
+        cFontesPDF.Instala()
+    End Sub
+
 
     Public varDocument As PdfDocument
     Private page As PdfPage

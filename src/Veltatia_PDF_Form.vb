@@ -10,6 +10,10 @@ Imports PdfSharp.Drawing.Layout
 
 Public Class Veltatia_PDF_Form
 
+    Shared Sub New()
+        cFontesPDF.Instala()
+    End Sub
+
 #Region "variaveis"
     ''' <summary>
     ''' A text box in PDF points. _FontStyle holds font-weight and font-style joined, and _FontColor
