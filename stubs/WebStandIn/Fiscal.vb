@@ -61,7 +61,6 @@ Module Fiscal
     End Function
 
     Private Function Consulta(varChave As String) As String
-        If Not ChaveValida(varChave) Then Return "<retConsSitNFe><cStat>236</cStat><xMotivo>Rejeicao: Chave de Acesso invalida</xMotivo></retConsSitNFe>"
         If Not vSituacoes.ContainsKey(varChave) Then Return "<retConsSitNFe><cStat>217</cStat><xMotivo>NF-e nao consta na base de dados da SEFAZ</xMotivo></retConsSitNFe>"
         If vSituacoes(varChave) = "101" Then Return "<retConsSitNFe><cStat>101</cStat><xMotivo>Cancelamento de NF-e homologado</xMotivo></retConsSitNFe>"
         Return "<retConsSitNFe><cStat>100</cStat><xMotivo>Autorizado o uso da NF-e</xMotivo></retConsSitNFe>"
