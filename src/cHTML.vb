@@ -109,7 +109,7 @@ Public Class cHTML
         For I = 1 To vPosicao
             wI = InStr(wHTML, vTagCLose, CompareMethod.Binary)
             If wI = 0 Then Return Nothing
-            wHTML = Mid(wHTML, wI + vTagCLose.Length + 1, wHTML.Length)
+            wHTML = Mid(wHTML, wI + vTagCLose.Length, wHTML.Length)
             resultado = wHTML
             wHTML = resultado.ToString
         Next

@@ -7,8 +7,8 @@ Public Class fBodyVeltatia
     Private vlADOCom As cBancoDados
 
     Private Sub fBodyVeltatia_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
-
+        btnManutencao.Enabled = Not IsNothing(vgUsuario) AndAlso vgUsuario.ADM
+        BuscaContaAPI()
     End Sub
 
     Private Sub fMe_Activated(sender As Object, e As EventArgs) Handles Me.Activated

@@ -1,0 +1,111 @@
+Imports System.Reflection
+
+''' <summary>
+''' Home, WhatsApp, vendor panel and terminal identification, as the main window opens them; the
+''' billing and licence answers come from the web stand-in.
+''' </summary>
+Public Class TelasInicioTests
+
+    Private ReadOnly Telas As Object = Global.TeltaLio.My.MyProject.Forms
+
+    Public Sub New()
+        Ambiente.Prepara()
+        vgEmpresaDados.CNPJ = "11.222.333/0001-81"
+        vgUsuario = New cUsuario With {.ADM = True, .Codigo = "001"}
+    End Sub
+
+    ''' <summary>
+    ''' Runs the forms' events until the condition holds or the seconds pass.
+    ''' </summary>
+    Private Function Espera(varCondicao As Func(Of Boolean), varSegundos As Double) As Boolean
+        Dim varFim As Date = Date.Now.AddSeconds(varSegundos)
+        Do Until varCondicao() OrElse Date.Now > varFim
+            Processa()
+        Loop
+        Return varCondicao()
+    End Function
+
+    <Fact>
+    Sub Whats_le_o_nome_do_contato_da_pagina()
+        Dim varPagina As String = IO.Path.Combine(IO.Path.GetTempPath(), "whats-teste.html")
+        IO.File.WriteAllText(varPagina, "<html><body><div id=""side""><span>Conversas</span></div>" &
+            "<div id=""main""><header><span>foto</span><span>Maria Silva</span></header><div>Oi</div></div></body></html>")
+        Dim varPrincipal As fPrincipal = Telas.fPrincipal
+        varPrincipal.lstContatos.Items.Clear()
+        Dim varWhats As fBodyWhats = Telas.fBodyWhats
+        cForms.openChildForm(varWhats)
+        Processa()
+        varWhats.WebView1.Url = New Uri(varPagina).AbsoluteUri
+        Assert.True(Espera(Function() varWhats.btnContato.Text = "Whats - Maria Silva", 4))
+        Espera(Function() False, 1.5)
+        Assert.Equal(1, varPrincipal.lstContatos.Items.Cast(Of Object).Count(Function(varItem) varItem.ToString().EndsWith(" - Maria Silva")))
+        Assert.False(varPrincipal.lblLancar.Visible)
+    End Sub
+
+    <Fact>
+    Sub Logout_automatico_uma_vez()
+        Dim varPrincipal As fPrincipal = Telas.fPrincipal
+        Dim varInicio As fBodyAInicio = Telas.fBodyAInicio
+        varPrincipal.btnMWhats.Enabled = True
+        varPrincipal.btnMSIWeb.Enabled = True
+        Dim varDesloga As MethodInfo = GetType(fBodyAInicio).GetMethod("Desloga", BindingFlags.NonPublic Or BindingFlags.Instance)
+        varDesloga.Invoke(varInicio, Nothing)
+        varDesloga.Invoke(varInicio, Nothing)
+        Processa()
+        Assert.Equal(1, varInicio.lstAtividades.Items.Cast(Of Object).Count(Function(varItem) varItem.ToString().EndsWith("Auto deslogado")))
+        Assert.False(varPrincipal.btnMWhats.Enabled)
+        Assert.False(varPrincipal.btnMSIWeb.Enabled)
+        Assert.True(varInicio.Visible)
+    End Sub
+
+    <Fact>
+    Sub Painel_mostra_a_conta_vencida_e_o_pix()
+        Dim varPainel As fBodyVeltatia = Telas.fBodyVeltatia
+        cForms.openChildForm(varPainel)
+        Processa()
+        Assert.Equal(Date.Today.AddDays(-5).ToString("d"), CDate(varPainel.lblVencimento.Text).ToString("d"))
+        Assert.Equal("Vencido", varPainel.LblVencendo.Text)
+        Assert.True(varPainel.btnManutencao.Enabled)
+        varPainel.btnPIX.PerformClick()
+        Assert.NotNull(varPainel.picPIX.Image)
+    End Sub
+
+    <Fact>
+    Sub Aviso_de_conta_e_pagar_depois()
+        Executa("Delete from configpn")
+        vgNTerminal = "001"
+        Dim varTerminal As fTerminal = Telas.fTerminal
+        Dim varAberturas As Integer = 0
+        Dim varTimer As New Timer With {.Interval = 200}
+        AddHandler varTimer.Tick, Sub()
+                                      If Not varTerminal.Visible Then Exit Sub
+                                      varAberturas += 1
+                                      Assert.Equal("Vencido", varTerminal.lblVencendo.Text)
+                                      Assert.Equal(varTerminal.TabPage3, varTerminal.tabAbas.SelectedTab)
+                                      varTerminal.btnPagarDepois.PerformClick()
+                                  End Sub
+        varTimer.Start()
+        varTerminal.BuscaContaAPI()
+        varTerminal.BuscaContaAPI()
+        varTimer.Stop()
+        Assert.Equal(1, varAberturas)
+        Assert.StartsWith(cFormat.Somente_Numero(varTerminal.lblVencimento.Text, "") & "-",
+                          Valor("Select Valor from configpn Where N_Terminal = '001' and Codigo = 'AvisoVencimento'"))
+    End Sub
+
+    <Fact>
+    Sub Registro_recusado_e_cnpj_errado()
+        Dim varIni As String = App_Path() & "\Veltatia.ini"
+        ConfigSet(varIni, "Veltatia", "CNPJ", "-")
+        vgEmpresaDados.CNPJ = ""
+        Dim varTerminal As fTerminal = Telas.fTerminal
+        varTerminal.txtCNPJ.Text = "11.222.333/0001-80"
+        varTerminal.Registra_Terminal()
+        Assert.True(Application.OpenForms.OfType(Of PN_Alert)().Any(Function(varAlerta) varAlerta.Controls.Find("lblMsg", True)(0).Text = "Erro no CNPJ"))
+        varTerminal.txtCNPJ.Text = "11.222.333/0001-81"
+        varTerminal.Registra_Terminal()
+        Assert.True(Application.OpenForms.OfType(Of PN_Alert)().Any(Function(varAlerta) varAlerta.Controls.Find("lblMsg", True)(0).Text = "CNPJ não encontrado."))
+        Assert.Equal("-", ConfigGet(varIni, "Veltatia", "CNPJ", ""))
+    End Sub
+
+End Class
