@@ -43,7 +43,8 @@ case "${1:-test}" in
     mariadb -e "GRANT ALL PRIVILEGES ON veltatia_teste.* TO 'veltatia'@'localhost'; GRANT ALL PRIVILEGES ON veltatia_teste.* TO 'veltatia'@'%'"
     dotnet build tests/TeltaLio.Tests -nologo -v q
     standin
-    xvfb-run -a -s "-screen 0 1400x900x24" dotnet test tests/TeltaLio.Tests --no-build -nologo
+    # A window manager, so that forms get activated as on a desktop.
+    xvfb-run -a -s "-screen 0 1400x900x24" bash -c 'openbox & sleep 1; dotnet test tests/TeltaLio.Tests --no-build -nologo' 
     ;;
   run)
     banco
@@ -52,7 +53,7 @@ case "${1:-test}" in
     ini=src/bin/Debug/net48/Veltatia.ini
     [ -f "$ini" ] || printf '[Veltatia]\nIPServidor=localhost\nBDCliente=veltatia\n' > "$ini"
     cd src/bin/Debug/net48
-    if [ -n "${DISPLAY:-}" ]; then mono TeltaLio.exe; else xvfb-run -a -s "-screen 0 1400x900x24" mono TeltaLio.exe; fi
+    if [ -n "${DISPLAY:-}" ]; then mono TeltaLio.exe; else xvfb-run -a -s "-screen 0 1400x900x24" bash -c 'openbox & mono TeltaLio.exe'; fi
     ;;
   *) echo "usage: bash build.sh test|run" >&2; exit 2 ;;
 esac

@@ -92,7 +92,7 @@ Public Class fCadastroSimples
         lblID.Text = vlID
         txtCodigo.Text = lblID.Text
         Dim vlRow As DataRow = vlADOCom.FindRow(vTabela, "Codigo = '" & Replace(lblID.Text, "'", "''") & "'")
-        txtDescricao.Text = vlRow.Item("Descricao").ToString()
+        txtDescricao.Text = vlRow.Item(vCampoDescricao).ToString()
     End Sub
     Private Function Grava_Registro() As Boolean
         Grava_Registro = False

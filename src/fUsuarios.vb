@@ -328,6 +328,7 @@ Public Class fUsuarios
             Dim vFuncao As String = grdAcessos.Rows(I).Cells("colbCodFuncao").FormattedValue
             Dim vRow As DataRow = vlADOCom.FindRow("usuarios_acessos", "UsuarioId = '" & txtCodUsuario.Text.Replace("\", "\\").Replace("'", "''") & "' And Funcao = '" & vFuncao & "' ")
             If grdAcessos.Rows(I).Cells("colbAcesso").FormattedValue = True Then
+                vRow("EmpresaDestino") = vgEmpresaDados.CNPJ
                 vRow("UsuarioId") = txtCodUsuario.Text
                 vRow("Funcao") = vFuncao
                 vRow("TipoAcesso") = 1

@@ -24,11 +24,16 @@ Module mForms
         End Sub
 
         ''' <summary>
-        ''' Shows the form modally; returns when the form hides or closes.
+        ''' Shows the form modally; returns when the form hides or closes. The forms that were enabled
+        ''' are enabled again after it (Mono leaves owned forms disabled).
         ''' </summary>
         Public Shared Sub OpenModal(varForm As Form)
             If varForm.Visible Then varForm.Hide()
+            Dim varAtivos As List(Of Form) = Application.OpenForms.Cast(Of Form).Where(Function(varF) varF.Enabled AndAlso varF IsNot varForm).ToList()
             varForm.ShowDialog()
+            For Each varAtivo As Form In varAtivos
+                If Not varAtivo.IsDisposed Then varAtivo.Enabled = True
+            Next
         End Sub
 
         ''' <summary>

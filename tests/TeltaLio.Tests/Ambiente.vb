@@ -12,6 +12,10 @@ Module Ambiente
     Public Const BancoTeste As String = "veltatia_teste"
 
     Public Sub Prepara()
+        ' Each test starts with no window open, as the program does.
+        For Each varForm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            varForm.Dispose()
+        Next
         ConfigSet(App_Path() & "\Veltatia.ini", "Veltatia", "IPServidor", "localhost")
         ConfigSet(App_Path() & "\Veltatia.ini", "Veltatia", "BDCliente", BancoTeste)
         If IsNothing(vgADOComLoc) Then vgADOComLoc = New cBancoDados(Nothing)
@@ -42,5 +46,55 @@ Module Ambiente
             Threading.Thread.Sleep(20)
         Next
     End Sub
+
+    ''' <summary>
+    ''' Types the text into the field and presses Enter, as a user does.
+    ''' </summary>
+    Public Sub Digita(varCampo As PN_Text, varTexto As String)
+        varCampo.Text = varTexto
+        GetType(PN_Text).GetMethod("txtPN_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(varCampo, {varCampo, New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
+    ''' <summary>
+    ''' While a modal form is up, runs the action on it once (which must hide it).
+    ''' </summary>
+    Public Sub NoModal(varForm As Form, varAcao As Action)
+        Dim varTimer As New Timer With {.Interval = 200}
+        AddHandler varTimer.Tick, Sub()
+                                      If Not varForm.Visible Then Exit Sub
+                                      varTimer.Stop()
+                                      varAcao()
+                                  End Sub
+        varTimer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Presses Enter on the next message box titled varTitulo; the task tells whether one came.
+    ''' </summary>
+    Public Function FechaMensagem(varTitulo As String) As Task(Of Boolean)
+        Return Task.Run(Function()
+                            For varI As Integer = 1 To 50
+                                Threading.Thread.Sleep(200)
+                                Dim varJanela As String = Xdotool("search --name ""^" & varTitulo & "$""")
+                                If varJanela <> "" Then
+                                    Xdotool("key --window " & varJanela.Split(CChar(vbLf))(0) & " Return")
+                                    Return True
+                                End If
+                            Next
+                            Return False
+                        End Function)
+    End Function
+
+    Public Function Xdotool(varArgumentos As String) As String
+        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("xdotool", varArgumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim varSaida As String = varProcesso.StandardOutput.ReadToEnd().Trim()
+        varProcesso.WaitForExit()
+        Return varSaida
+    End Function
+
+    Public Function Alertou(varTexto As String) As Boolean
+        Return Application.OpenForms.OfType(Of PN_Alert)().Any(Function(varAlerta) varAlerta.Controls.Find("lblMsg", True)(0).Text = varTexto)
+    End Function
 
 End Module

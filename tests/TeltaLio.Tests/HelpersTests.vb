@@ -57,16 +57,14 @@ Public Class HelpersTests
     <Fact>
     Sub Servico_sem_resposta_da_nothing()
         Dim varWS As New cConsomeWSAPI With {.URLWSDL = "http://127.0.0.1:1/nada", .ConteudoBody = "<Nada/>"}
-        Dim varProxy As String = Environment.GetEnvironmentVariable("http_proxy")
-        Environment.SetEnvironmentVariable("http_proxy", Nothing)
+        Dim varProxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
         Try
             Net.WebRequest.DefaultWebProxy = Nothing
             Assert.Null(varWS.SendRequestGET(2000))
             Assert.Null(varWS.SendRequestPOST("application/json"))
             Assert.False(varWS.ExecutaWSe(2000))
         Finally
-            Net.WebRequest.DefaultWebProxy = Net.WebRequest.GetSystemWebProxy()
-            Environment.SetEnvironmentVariable("http_proxy", varProxy)
+            Net.WebRequest.DefaultWebProxy = varProxy
         End Try
     End Sub
 

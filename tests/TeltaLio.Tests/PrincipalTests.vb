@@ -88,11 +88,4 @@ Public Class PrincipalTests
         Assert.Equal("", Xdotool("search --name ""Identifica""").Trim())
     End Sub
 
-    Private Function Xdotool(varArgumentos As String) As String
-        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("xdotool", varArgumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim varSaida As String = varProcesso.StandardOutput.ReadToEnd().Trim()
-        varProcesso.WaitForExit()
-        Return varSaida
-    End Function
-
 End Class

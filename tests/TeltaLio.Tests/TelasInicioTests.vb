@@ -101,10 +101,10 @@ Public Class TelasInicioTests
         Dim varTerminal As fTerminal = Telas.fTerminal
         varTerminal.txtCNPJ.Text = "11.222.333/0001-80"
         varTerminal.Registra_Terminal()
-        Assert.True(Application.OpenForms.OfType(Of PN_Alert)().Any(Function(varAlerta) varAlerta.Controls.Find("lblMsg", True)(0).Text = "Erro no CNPJ"))
+        Assert.True(Alertou("Erro no CNPJ"))
         varTerminal.txtCNPJ.Text = "11.222.333/0001-81"
         varTerminal.Registra_Terminal()
-        Assert.True(Application.OpenForms.OfType(Of PN_Alert)().Any(Function(varAlerta) varAlerta.Controls.Find("lblMsg", True)(0).Text = "CNPJ não encontrado."))
+        Assert.True(Alertou("CNPJ não encontrado."))
         Assert.Equal("-", ConfigGet(varIni, "Veltatia", "CNPJ", ""))
     End Sub
 
