@@ -17,12 +17,15 @@ Public Class cFormat
         Return varRetorno.ToString()
     End Function
 
+    ''' <summary>
+    ''' The whole part of the number zero-padded to 3 digits ("1,00" and 1 give "001").
+    ''' </summary>
     Public Shared Function Digito3(varNumero As Object) As String
-        Return Somente_Numero(varNumero, "0").PadLeft(3, "0"c)
+        Return Fix(If(Numero(varNumero), 0)).ToString("000")
     End Function
 
     Public Shared Function Digito6(varNumero As Object) As String
-        Return Somente_Numero(varNumero, "0").PadLeft(6, "0"c)
+        Return Fix(If(Numero(varNumero), 0)).ToString("000000")
     End Function
 
     ''' <summary>
@@ -30,11 +33,17 @@ Public Class cFormat
     ''' comma, a point ("1500.5"); empty or invalid text gives varDefault.
     ''' </summary>
     Public Shared Function Moeda(varValor As Object, varDefault As String) As String
+        Dim varNumero As Double? = Numero(varValor)
+        If IsNothing(varNumero) Then Return varDefault
+        Return varNumero.Value.ToString("0.00", vCulturaBR)
+    End Function
+
+    Private Shared Function Numero(varValor As Object) As Double?
         Dim varTexto As String = If(varValor, "").ToString().Trim()
         If varTexto.Contains(",") Then varTexto = varTexto.Replace(".", "").Replace(",", ".")
         Dim varNumero As Double
-        If Not Double.TryParse(varTexto, NumberStyles.Float, CultureInfo.InvariantCulture, varNumero) Then Return varDefault
-        Return varNumero.ToString("0.00", vCulturaBR)
+        If Not Double.TryParse(varTexto, NumberStyles.Float, CultureInfo.InvariantCulture, varNumero) Then Return Nothing
+        Return varNumero
     End Function
 
     ''' <summary>

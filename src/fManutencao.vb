@@ -37,7 +37,7 @@ Public Class fManutencao
     End Sub
 
     'BOTÕES MENU LATERAL ESQ
-    Private Sub btnMFechar_Click(sender As Object, e As EventArgs)
+    Private Sub btnMFechar_Click(sender As Object, e As EventArgs) Handles btnMFechar.Click
         pnlMenuL.Visible = False
 
     End Sub
@@ -220,7 +220,7 @@ Public Class fManutencao
 
             End If
         Next
-        vSQL = "Update Clientes set Codigo = mid(Codigo,2,99)"
+        vSQL = "Update Clientes set Codigo = mid(Codigo,2,99) Where Codigo like 'X%'"
         vlADOCom.Comando_SQL(vSQL, False)
 
         Me.lblStatus.Text = "OK, codificação feita."

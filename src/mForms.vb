@@ -15,8 +15,6 @@ Module mForms
                     varItem.Text = ""
                 ElseIf TypeOf varItem Is ComboBox Then
                     CType(varItem, ComboBox).SelectedIndex = -1
-                ElseIf TypeOf varItem Is CheckBox Then
-                    CType(varItem, CheckBox).Checked = False
                 Else
                     Clear(varItem)
                 End If

@@ -62,7 +62,7 @@ CREATE TABLE IF NOT EXISTS contas_mensais (Id INT AUTO_INCREMENT PRIMARY KEY, Co
   TipoRP VARCHAR(1), TipoCobranca VARCHAR(20), CPlanoContas VARCHAR(20), ValorParcela DOUBLE,
   Observacao VARCHAR(200), VencimentoInicial DATE);
 CREATE TABLE IF NOT EXISTS ctareceber (Id INT AUTO_INCREMENT PRIMARY KEY, CodigoCliente VARCHAR(20),
-  DataFaturaIND VARCHAR(8), DocumentoOrigem VARCHAR(50), Vencimento DATE, VencimentoIND VARCHAR(8), Valor DOUBLE,
+  DataFaturaIND VARCHAR(8), DocumentoOrigem VARCHAR(50), Vencimento VARCHAR(10), VencimentoIND VARCHAR(8), Valor DOUBLE,
   CodigoHistorico VARCHAR(20), CentroCusto VARCHAR(20), Observacao VARCHAR(200), Pago VARCHAR(1));
 
 -- Valores gravados como texto pt-BR ("1500,00") pelo NFe_VeltaTia.
