@@ -135,11 +135,12 @@ Public Class cContasRP
             Else
                 vConta.Vencimento = CDate(Mid(varMesAno, 1, 4) & "-" & Mid(varMesAno, 5, 2) & "-" & Format(CDate(varR("VencimentoInicial")).Day, "00"))
             End If
-            ' When an entry for this template and month exists, Grava_Conta is called only while
-            ' the first one found has Situacao "00". Entries in any other situation are left as
+            ' When an entry for this template and month exists, it is updated only while the
+            ' first one found has Situacao "00". Entries in any other situation are left as
             ' they are.
             If varTableCompara.Rows.Count > 0 Then
                 If varTableCompara.Rows(0)("Situacao").ToString = "00" Then
+                    vConta.Id = varTableCompara.Rows(0)("Id").ToString
                     Grava_Conta(vConta, vlADOCom)
                 End If
             Else
