@@ -43,8 +43,7 @@ case "${1:-test}" in
     mariadb -e "GRANT ALL PRIVILEGES ON veltatia_teste.* TO 'veltatia'@'localhost'; GRANT ALL PRIVILEGES ON veltatia_teste.* TO 'veltatia'@'%'"
     dotnet build tests/TeltaLio.Tests -nologo -v q
     standin
-    # A window manager, so that forms get activated as on a desktop.
-    xvfb-run -a -s "-screen 0 1400x900x24" bash -c 'openbox & sleep 1; dotnet test tests/TeltaLio.Tests --no-build -nologo' 
+    xvfb-run -a -s "-screen 0 1400x900x24" dotnet test tests/TeltaLio.Tests --no-build -nologo
     ;;
   run)
     banco
@@ -53,7 +52,9 @@ case "${1:-test}" in
     ini=src/bin/Debug/net48/Veltatia.ini
     [ -f "$ini" ] || printf '[Veltatia]\nIPServidor=localhost\nBDCliente=veltatia\n' > "$ini"
     cd src/bin/Debug/net48
-    if [ -n "${DISPLAY:-}" ]; then mono TeltaLio.exe; else xvfb-run -a -s "-screen 0 1400x900x24" bash -c 'openbox & mono TeltaLio.exe'; fi
+    export LANG=pt_BR.UTF-8  # numbers and dates as on a Brazilian desktop
+    # Under Xvfb a window manager activates the windows, as on a desktop.
+    if [ -n "${DISPLAY:-}" ]; then mono TeltaLio.exe; else xvfb-run -a -s "-screen 0 1400x900x24" bash -c '(openbox || true) & mono TeltaLio.exe'; fi
     ;;
   *) echo "usage: bash build.sh test|run" >&2; exit 2 ;;
 esac

@@ -38,14 +38,23 @@ Module Ambiente
     End Function
 
     ''' <summary>
-    ''' Lets the forms handle their pending events (Load, Activated, clicks).
+    ''' Lets the forms handle their pending events (Load, clicks) and activates the newest visible
+    ''' window, as a desktop's window manager does.
     ''' </summary>
     Public Sub Processa()
         For varI As Integer = 1 To 5
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Next
+        Dim varAtiva As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(varF) varF.Visible AndAlso Not TypeOf varF Is PN_Alert)
+        If Not IsNothing(varAtiva) AndAlso varAtiva IsNot vUltimaAtiva Then
+            vUltimaAtiva = varAtiva
+            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varAtiva, {EventArgs.Empty})
+            Application.DoEvents()
+        End If
     End Sub
+
+    Private vUltimaAtiva As Form
 
     ''' <summary>
     ''' Types the text into the field and presses Enter, as a user does.

@@ -107,7 +107,7 @@ Public Class EstoqueContasTests
     End Sub
 
     Private Function TextoPDF(varArquivo As String) As String
-        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & varArquivo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & varArquivo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
         Dim varTexto As String = varProcesso.StandardOutput.ReadToEnd()
         varProcesso.WaitForExit()
         Return varTexto

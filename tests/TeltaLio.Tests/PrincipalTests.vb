@@ -75,14 +75,14 @@ Public Class PrincipalTests
             IO.File.Copy(varArquivo, IO.Path.Combine(varPasta, IO.Path.GetFileName(varArquivo)))
         Next
         IO.File.SetLastWriteTime(IO.Path.Combine(varPasta, "TeltaLio.exe"), Date.Now.AddDays(-60))
-        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("mono", "TeltaLio.exe") With {.WorkingDirectory = varPasta, .UseShellExecute = False})
+        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("bash", "-c ""mono TeltaLio.exe > saida.txt 2>&1""") With {.WorkingDirectory = varPasta, .UseShellExecute = False})
         Dim varJanela As String = ""
         For varI As Integer = 1 To 100
             Threading.Thread.Sleep(200)
             varJanela = Xdotool("search --name ""^Aviso$""")
             If varJanela <> "" Then Exit For
         Next
-        Assert.NotEqual("", varJanela)
+        Assert.True(varJanela <> "", IO.File.ReadAllText(IO.Path.Combine(varPasta, "saida.txt")))
         Xdotool("key --window " & varJanela.Split(CChar(vbLf))(0) & " Return")
         Assert.True(varProcesso.WaitForExit(15000))
         Assert.Equal("", Xdotool("search --name ""Identifica""").Trim())

@@ -66,6 +66,7 @@ Public Class TelasCadastroTests
                                   Digita(varPesquisa.txtPesquisa, "Car")
                                   Assert.Equal(1, varPesquisa.grdPesquisa.Rows.Count)
                                   varPesquisa.grdPesquisa.CurrentCell = varPesquisa.grdPesquisa.Rows(0).Cells(0)
+                                  Processa()
                                   varPesquisa.btnSelecionar.PerformClick()
                               End Sub)
         varTela.btnFindUsuario.PerformClick()
