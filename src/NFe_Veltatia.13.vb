@@ -62,10 +62,9 @@ Partial Public Class NFe_VeltaTia
             Else
                 NFeIDE.TipoES = nModel.ChildNodes(7).InnerText
             End If
-            ' FirstChild is the first group under total. Its ninth child (index 8) is taken as the
-            ' invoice total.
+            ' FirstChild is the first group under total (ICMSTot); its vNF is the invoice total.
             nModel = docXML.SelectSingleNode(myNodeName & "nfe:NFe/nfe:infNFe/nfe:total", nsManager).FirstChild
-            NFeTotalizador.ValorNFe = nModel.ChildNodes(8).InnerText
+            NFeTotalizador.ValorNFe = nModel("vNF").InnerText
 
             'pegueDadosEmitente XML
             nModel = docXML.SelectSingleNode(myNodeName & "nfe:NFe/nfe:infNFe/nfe:emit", nsManager)
