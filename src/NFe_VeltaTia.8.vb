@@ -341,12 +341,13 @@ Partial Class NFe_VeltaTia
                 Me.Conector.Path_DocumentoPDF += "\" + Format(DateTime.Now, "yyyy-MM") + "\XML\NFCe\NFCe-" + Me.NFeIDE.NumeroNFe + "-" + Me.NFeIDE.SerieNFe + ".pdf"
             End If
         End If
-        ' The PNG path is the PDF path lowercased, with every "pdf" in it replaced by "png",
-        ' directory names included.
+        ' The QR code holds the NFC-e's consultation URL read from the XML. Its PNG path is the PDF
+        ' path lowercased, with every "pdf" in it replaced by "png", directory names included.
+        Dim varQRCode As String = Me.PathImagemBarras
         Me.PathImagemBarras = Me.Conector.Path_DocumentoPDF.ToLower.Replace("pdf", "png")
 
         Dim qrcodeEncoder As New QRCodeEncoder()
-        Dim bm As Bitmap = qrcodeEncoder.Encode(PathImagemBarras)
+        Dim bm As Bitmap = qrcodeEncoder.Encode(varQRCode)
         bm.Save(PathImagemBarras)
         rect = New XRect(72, rect.Y + 14, 80, 80)
         ' The image is disposed before the temporary PNG is deleted. That way it is no longer held

@@ -80,4 +80,76 @@ Public Class NFeTests
         Assert.Equal("Erro no cadastro cliente : nome / CPF CNPJ", varMsg)
     End Sub
 
+    <Fact>
+    Sub Grava_a_nota_e_o_retorno_da_sefaz()
+        Ambiente.Prepara()
+        Executa("Truncate table dfec")
+        Executa("Truncate table dfei")
+        Dim varNFe As NFe_VeltaTia = Leia("nfe55.xml")
+        Dim varBD As New cBancoDados(Nothing)
+        Dim varID As String = ""
+        Assert.True(varNFe.Grava_DFe(varBD, varID, "VND-9"))
+        Assert.Equal("1", varID)
+        Assert.Equal("VND-9|NFe|000123|001|S|11/12/2024|10,00|50,00|" & varNFe.NFeIDE.ChaveDocumento,
+                     Valor("Select concat_ws('|', Id_Referencia, TipoDFe, NumeroDFe, SerieDFe, TipoES, DataSaida, ValorFrete, TotalNotaFiscal, ChaveDFe) from dfec"))
+        Assert.Equal(44, varNFe.NFeIDE.ChaveDocumento.Length)
+        Assert.Equal("DFE-1|1|Caneta azul|10|2,50;DFE-1|2|Caderno 96 folhas|1,500|10,00",
+                     Valor("Select group_concat(concat_ws('|', Id_Referencia, Item, Descricao, Quantidade, ValorUnitario) order by Item separator ';') from dfei"))
+        varNFe.Conector.Retorno_Situacao_Codigo = "100"
+        varNFe.Conector.Retorno_Situacao_Mensagem = "Autorizado o uso da NF-e"
+        varNFe.Grava_AtualizacaoSefaz(varBD)
+        Assert.Equal("100|Autorizado o uso da NF-e|00", Valor("Select concat_ws('|', CodigoRetornoSEFAZ, DescricaoRetornoSEFAZ, Situacao) from dfec"))
+        varBD.Dispose()
+    End Sub
+
+    <Fact>
+    Sub Danfe_desenhada_com_codigo_de_barras()
+        Dim varNFe As NFe_VeltaTia = Leia("nfe55.xml")
+        varNFe.GeraNFePDFAntiga()
+        Dim varTexto As String = TextoPDF(varNFe.Conector.Path_DocumentoPDF)
+        For Each varEsperado As String In {"Loja Modelo Ltda", "Comercial Pampa SA", "Caneta azul", "Caderno 96 folhas", "Transportes Sul Ltda", "50,00"}
+            Assert.Contains(varEsperado, varTexto)
+        Next
+        Assert.Equal(Chave55, Decodifica(varNFe.Conector.Path_DocumentoPDF, ZXing.BarcodeFormat.CODE_128))
+    End Sub
+
+    <Fact>
+    Sub Nfce_com_qr_code_da_url()
+        Dim varNFe As NFe_VeltaTia = Leia("nfce65.xml")
+        Dim varXML As New Xml.XmlDocument
+        varXML.Load(Amostra("nfce65.xml"))
+        Dim varURL As String = varXML.GetElementsByTagName("qrCode")(0).InnerText
+        Assert.StartsWith("https://www.sefaz.rs.gov.br/NFCE/NFCE-COM.aspx?p=" & Chave65, varURL)
+        Assert.Equal(2, varNFe.NFePagamento.ListaPagamentos.Count)
+        varNFe.GeraNFCePDF()
+        Dim varTexto As String = TextoPDF(varNFe.Conector.Path_DocumentoPDF)
+        For Each varEsperado As String In {"Caneta azul", "Borracha branca", "Dinheiro", "Cartão de Crédito", "8,00"}
+            Assert.Contains(varEsperado, varTexto)
+        Next
+        Assert.Equal(varURL, Decodifica(varNFe.Conector.Path_DocumentoPDF, ZXing.BarcodeFormat.QR_CODE))
+    End Sub
+
+    Public Shared Function TextoPDF(varArquivo As String) As String
+        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & varArquivo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
+        Dim varTexto As String = varProcesso.StandardOutput.ReadToEnd()
+        varProcesso.WaitForExit()
+        Return varTexto
+    End Function
+
+    ''' <summary>
+    ''' The text of the first code of that kind among the PDF's images (pdfimages, then ZXing).
+    ''' </summary>
+    Private Function Decodifica(varArquivo As String, varFormato As ZXing.BarcodeFormat) As String
+        Dim varPrefixo As String = IO.Path.Combine(vPasta, "img")
+        Process.Start(New ProcessStartInfo("pdfimages", "-png """ & varArquivo & """ """ & varPrefixo & """") With {.UseShellExecute = False}).WaitForExit()
+        Dim varLeitor As New ZXing.BarcodeReader With {.Options = New ZXing.Common.DecodingOptions With {.PossibleFormats = {varFormato}, .TryHarder = True}}
+        For Each varImagem As String In IO.Directory.GetFiles(vPasta, "img*.png")
+            Using varBitmap As New Bitmap(varImagem)
+                Dim varResultado As ZXing.Result = varLeitor.Decode(varBitmap)
+                If Not IsNothing(varResultado) Then Return varResultado.Text
+            End Using
+        Next
+        Return Nothing
+    End Function
+
 End Class
