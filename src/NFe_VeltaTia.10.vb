@@ -375,10 +375,10 @@ Partial Public Class NFe_VeltaTia
 
         posY += 11
         posX = -462
-        esquadro.DrawString(NFeTotalizador.ISSQNValorRetido.ToString().Replace(".", ","), verdanaB8, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height), formatString)
+        esquadro.DrawString(NFeTotalizador.ValorTotalISSQN.ToString().Replace(".", ","), verdanaB8, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height), formatString)
 
         posX = -390
-        esquadro.DrawString(NFeTotalizador.ValorTotalDeducoes.ToString().Replace(".", ","), verdanaB8, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height), formatString)
+        esquadro.DrawString(NFeTotalizador.ISSQNValorRetido.ToString().Replace(".", ","), verdanaB8, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height), formatString)
 
         posX = -252
         esquadro.DrawString(NFeTotalizador.ValorDescCond.ToString().Replace(".", ","), verdanaB8, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height), formatString)

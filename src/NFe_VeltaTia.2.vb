@@ -675,7 +675,7 @@ PULO5:
                 ' Codes longer than 8 characters get a font sized to fit a width of 38, so they
                 ' stay in their column.
                 If NFeProdutos.Item(varJ).CodigoProduto.Length > 8 Then
-                    Dim fntG As New XFont(varPDF.PDFText._FontName, varPDF.PDFText._FontSize)
+                    Dim fntG As New XFont(If(varPDF.PDFText._FontName, ""), varPDF.PDFText._FontSize)
                     varPDF.PDFText._FontSize = varPDF.PDFFontSize(NFeProdutos.Item(varJ).CodigoProduto, fntG, 38)
                 End If
                 varPDF.PDFText._Alignment = XParagraphAlignment.Right
@@ -781,7 +781,7 @@ PULO5:
                 ' IPI is printed only when numeric, in a font sized for the 18-wide column. The
                 ' size is then set back for the next columns.
                 If IsNumeric(NFeProdutos.Item(varJ).ValorIPI) Then
-                    Dim fntG As New XFont(varPDF.PDFText._FontName, varPDF.PDFText._FontSize)
+                    Dim fntG As New XFont(If(varPDF.PDFText._FontName, ""), varPDF.PDFText._FontSize)
                     varPDF.PDFText._FontSize = varPDF.PDFFontSize(cFormat.Moeda(NFeProdutos.Item(varJ).ValorIPI.Replace(".", ","), ""), fntG, 18)
                     varPDF.Imprime_Texto(NFeProdutos.Item(varJ).ValorIPI)
                     varPDF.PDFText._FontSize = varFontLarge

@@ -322,7 +322,7 @@ Partial Public Class Veltatia_PDF
     Public Function PDFBreakWord(ByVal varTexto As String, Optional ByVal varFonte As XFont = Nothing, Optional ByVal varWidth As Int32 = -1) As String
         ' Quebra Linha de forma correta
         If varWidth = -1 Then varWidth = PDFText._Width
-        If IsNothing(varFonte) Then varFonte = New XFont(PDFText._FontName, PDFText._FontSize)
+        If IsNothing(varFonte) Then varFonte = New XFont(If(PDFText._FontName, ""), PDFText._FontSize)
         Dim varMedidas() As String = varTexto.Split(New Char() {" "c})
         For varItemRow As Integer = 0 To varMedidas.Length - 1
 
@@ -466,7 +466,7 @@ Partial Public Class Veltatia_PDF
         If PDFText._FontSize = 0 Then PDFText._FontSize = 10
 
         ' Create an font
-        Dim font As XFont = New XFont(PDFText._FontName, PDFText._FontSize)
+        Dim font As XFont = New XFont(If(PDFText._FontName, ""), PDFText._FontSize)
         If PDFText._Height = 0 Then PDFText._Height = font.Height
         If PDFText._Width = 0 Then PDFText._Width = page.Width
 
@@ -481,9 +481,9 @@ Partial Public Class Veltatia_PDF
 
         ' Only the exact lowercase names "bold", "italic" and "bolditalic" change the style.
         ' Anything else draws regular.
-        If PDFText._FontStyle = "bold" Then font = New XFont(PDFText._FontName, PDFText._FontSize, XFontStyle.Bold)
-        If PDFText._FontStyle = "italic" Then font = New XFont(PDFText._FontName, PDFText._FontSize, XFontStyle.Italic)
-        If PDFText._FontStyle = "bolditalic" Then font = New XFont(PDFText._FontName, PDFText._FontSize, XFontStyle.BoldItalic)
+        If PDFText._FontStyle = "bold" Then font = New XFont(If(PDFText._FontName, ""), PDFText._FontSize, XFontStyle.Bold)
+        If PDFText._FontStyle = "italic" Then font = New XFont(If(PDFText._FontName, ""), PDFText._FontSize, XFontStyle.Italic)
+        If PDFText._FontStyle = "bolditalic" Then font = New XFont(If(PDFText._FontName, ""), PDFText._FontSize, XFontStyle.BoldItalic)
 
         Dim brush As XSolidBrush = New XSolidBrush(XBrushes.Black)
         ' Only these colour names are recognised. Any other value draws black.

@@ -152,4 +152,59 @@ Public Class NFeTests
         Return Nothing
     End Function
 
+    <Fact>
+    Sub Danfe_e_carta_de_correcao_sobre_o_modelo()
+        Dim varNFe As NFe_VeltaTia = Leia("nfe55.xml")
+        Dim varModelo As String = IO.Path.Combine(vPasta, "danfe.pdf")
+        IO.File.Copy(IO.Path.Combine(App_Path(), "Modelos", "DANFE.pdf"), varModelo)
+        varNFe.GeraNFePDF2(varModelo)
+        Dim varTexto As String = TextoPDF(varNFe.Conector.Path_DocumentoPDF)
+        For Each varEsperado As String In {"Comercial Pampa SA", "Caneta azul", "Caderno 96 folhas", "143240000123456"}
+            Assert.Contains(varEsperado, varTexto)
+        Next
+
+        Dim varCCe As New NFe_VeltaTia
+        varCCe.Conector.Path_Conector = vPasta
+        IO.File.Copy(Amostra("cce.xml"), IO.Path.Combine(vPasta, "cce.xml"))
+        Assert.True(varCCe.LeiaCartaC(IO.Path.Combine(vPasta, "cce.xml")))
+        Assert.Equal("143240000777777|000000123|001", varCCe.NFeEventos(0).Protocolo & "|" & varCCe.NFeEventos(0).NumeroNFe & "|" & varCCe.NFeEventos(0).Serie)
+        Dim varModeloCCe As String = IO.Path.Combine(vPasta, "cce-modelo.pdf")
+        IO.File.Copy(IO.Path.Combine(App_Path(), "Modelos", "CCe.pdf"), varModeloCCe)
+        varCCe.GeraCCe_PDF(varModeloCCe)
+        varTexto = TextoPDF(varCCe.Conector.Path_DocumentoPDF)
+        For Each varEsperado As String In {"Carta de Correcao", "Corrige o numero do endereco", "143240000777777"}
+            Assert.Contains(varEsperado, varTexto)
+        Next
+    End Sub
+
+    <Fact>
+    Sub Nfse_lida_e_impressa()
+        Dim varNFSe As New NFe_VeltaTia
+        varNFSe.Conector.Path_Conector = vPasta
+        IO.File.Copy(Amostra("nfse.xml"), IO.Path.Combine(vPasta, "nfse.xml"))
+        varNFSe.LeiaXML_NFSe(IO.Path.Combine(vPasta, "nfse.xml"))
+        Assert.Equal("2024000077|AB12CD34|31|Comercial Pampa SA", String.Join("|", varNFSe.NFeIDE.NumeroNFe, varNFSe.NFeIDE.CodigoNF, varNFSe.NFeIDE.RPSNumero, varNFSe.NFeDestinatario.Nome))
+        Assert.Equal(1000.0, varNFSe.NFeServicos(0).ValorServico)
+        varNFSe.Conector.Path_DocumentoPDF = IO.Path.Combine(vPasta, "nfse.pdf")
+        varNFSe.GeraNFSePDF()
+        Dim varTexto As String = TextoPDF(varNFSe.Conector.Path_DocumentoPDF)
+        Assert.Matches("Valor Total da Nota \(R\$\)\s+20,00\s+0\s+0\s+980,00", varTexto)
+        For Each varEsperado As String In {"RPS número 31", "Comercial Pampa SA", "Desenvolvimento de sistema de vendas", "1000,00", "980,00"}
+            Assert.Contains(varEsperado, varTexto)
+        Next
+    End Sub
+
+    <Fact>
+    Sub Arquivos_de_pedido_ao_conector()
+        Dim varNFe As NFe_VeltaTia = Leia("nfe55.xml")
+        varNFe.Gera_Consulta_NFeNum("123")
+        varNFe.Gera_Consulta_NFSeNum("31")
+        varNFe.Gera_Cancel_NFSeNum("31")
+        Dim varEntrada As String = IO.Path.Combine(vPasta, "Entrada", "PNXmls", "Transmissao")
+        Dim varConsulta = XDocument.Load(IO.Path.Combine(varEntrada, "Cons_NFe-000123.xml"))
+        Assert.Equal("NFe|11222333000181|123", String.Join("|", varConsulta...<ModeloDocumento>.Value, varConsulta...<CnpjEmissor>.Value, varConsulta...<NumeroInicial>.Value))
+        Assert.Equal("NFSe|31", XDocument.Load(IO.Path.Combine(varEntrada, "Cons_NFSe-000031.xml"))...<ModeloDocumento>.Value & "|" & XDocument.Load(IO.Path.Combine(varEntrada, "Cons_NFSe-000031.xml"))...<NumeroInicial>.Value)
+        Assert.Equal("110111|31", XDocument.Load(IO.Path.Combine(varEntrada, "Cancel_NFSe-000031.xml"))...<EveTp>.Value & "|" & XDocument.Load(IO.Path.Combine(varEntrada, "Cancel_NFSe-000031.xml"))...<RPSNumero>.Value)
+    End Sub
+
 End Class
