@@ -390,9 +390,9 @@ Partial Public Class NFe_VeltaTia
             posX = 410
             caneta.DrawString(Destinatario.LogradouroComplemento, times9, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height))
             posX = 489
-            ' DataHoraSaida is cut by position as "yyyy-MM-ddTHH:mm:ss" and shown as "dd/MM/yyyy".
+            ' DataHoraSaida is read as "dd/MM/yyyy HH:mm:ss"; its first 10 characters are the date.
             ' An empty value draws nothing. A non-empty value shorter than 10 characters throws.
-            If NFeIDE.DataHoraSaida <> "" Then caneta.DrawString(NFeIDE.DataHoraSaida.Substring(8, 2) & "/" & NFeIDE.DataHoraSaida.Substring(5, 2) & "/" & NFeIDE.DataHoraSaida.Substring(0, 4), times9, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height))
+            If NFeIDE.DataHoraSaida <> "" Then caneta.DrawString(NFeIDE.DataHoraSaida.Substring(0, 10), times9, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height))
 
             posY += 20
             posX = 17

@@ -400,9 +400,9 @@ Partial Public Class NFe_VeltaTia
                 caneta.Alignment = XParagraphAlignment.Left
                 caneta.DrawString(duplicata.NumeroDupli, times7, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height))
                 posX = (posX + 55)
-                ' DataVenc must be at least 10 characters in the form yyyy-MM-dd, and it
+                ' DataVenc must be at least 10 characters in the form dd/MM/yyyy, and it
                 ' prints as dd/MM/yy. A shorter string throws ArgumentOutOfRangeException.
-                caneta.DrawString(duplicata.DataVenc.Substring(8, 2) & "/" & duplicata.DataVenc.Substring(5, 2) & "/" & duplicata.DataVenc.Substring(2, 2), times7, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height))
+                caneta.DrawString(duplicata.DataVenc.Substring(0, 6) & duplicata.DataVenc.Substring(8, 2), times7, XBrushes.Black, New XRect(posX, posY, pagina.Width, pagina.Height))
                 caneta.Alignment = XParagraphAlignment.Right
                 caneta.DrawString(duplicata.ValorDupli, times7, XBrushes.Black, New XRect(offsetColuna, posY, pagina.Width, pagina.Height))
                 ' 55 + 83 = 138, which is one slip column.

@@ -107,7 +107,7 @@ Public Class NFeTests
         Dim varNFe As NFe_VeltaTia = Leia("nfe55.xml")
         varNFe.GeraNFePDFAntiga()
         Dim varTexto As String = TextoPDF(varNFe.Conector.Path_DocumentoPDF)
-        For Each varEsperado As String In {"Loja Modelo Ltda", "Comercial Pampa SA", "Caneta azul", "Caderno 96 folhas", "Transportes Sul Ltda", "50,00"}
+        For Each varEsperado As String In {"Loja Modelo Ltda", "Comercial Pampa SA", "Caneta azul", "Caderno 96 folhas", "Transportes Sul Ltda", "50,00", "11/12/2024", "10/01/25", "10/02/25"}
             Assert.Contains(varEsperado, varTexto)
         Next
         Assert.Equal(Chave55, Decodifica(varNFe.Conector.Path_DocumentoPDF, ZXing.BarcodeFormat.CODE_128))
