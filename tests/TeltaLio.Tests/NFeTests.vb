@@ -207,4 +207,23 @@ Public Class NFeTests
         Assert.Equal("110111|31", XDocument.Load(IO.Path.Combine(varEntrada, "Cancel_NFSe-000031.xml"))...<EveTp>.Value & "|" & XDocument.Load(IO.Path.Combine(varEntrada, "Cancel_NFSe-000031.xml"))...<RPSNumero>.Value)
     End Sub
 
+    <Fact>
+    Sub Confere_documentos_e_escreve_xml()
+        Dim varChave As String = ""
+        Assert.True(cXML.Confere_DFe(Amostra("nfe55.xml"), varChave))
+        Assert.Equal(Chave55, varChave)
+        Assert.False(cXML.Confere_DFe(Amostra("cce.xml"), varChave))
+        Assert.True(cXML.Confere_CCe(cXML.LeiaDFe(Amostra("cce.xml")), varChave))
+        Assert.Equal(Chave55, varChave)
+        Assert.False(cXML.Confere_CCe(cXML.LeiaDFe(Amostra("nfce65.xml")), varChave))
+        Dim varInf As Xml.XmlNode = cXML.XML_SelectNode(cXML.LeiaDFe(Amostra("nfce65.xml")), "infNFe", 1)
+        Assert.Equal("Borracha branca", cXML.XML_SelectNode(cXML.XML_SelectNode(varInf, "det", 2), "xProd", 1).InnerText)
+
+        Dim varEscrita As New cXML
+        varEscrita.XML_AddNode("Pedido")
+        varEscrita.XML_ElementStr("Numero", "42")
+        varEscrita.XML_EndNode()
+        Assert.Equal("42", varEscrita.XML_Finalize().SelectSingleNode("/Pedido/Numero").InnerText)
+    End Sub
+
 End Class
