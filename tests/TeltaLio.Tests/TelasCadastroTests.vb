@@ -173,4 +173,26 @@ Public Class TelasCadastroTests
         varBD.Dispose()
     End Sub
 
+    <Fact>
+    Sub Grupo_pela_pesquisa_desfazer_e_fechar()
+        Dim varTela As fUsuarios = AbreUsuarios()
+        NoModal(Telas.pGeral, Sub()
+                                  Dim varPesquisa As pGeral = Telas.pGeral
+                                  Processa()
+                                  Digita(varPesquisa.txtPesquisa, "Balc")
+                                  varPesquisa.grdPesquisa.CurrentCell = varPesquisa.grdPesquisa.Rows(0).Cells(0)
+                                  Processa()
+                                  varPesquisa.btnSelecionar.PerformClick()
+                              End Sub)
+        varTela.btnFindGrupo.PerformClick()
+        Assert.Equal("001", varTela.txtGrupo.Text)
+        Assert.Equal("Balcão", varTela.lblGrupo.Text)
+        Digita(varTela.txtNome, "Rascunho")
+        varTela.btnDesfazer.PerformClick()
+        Assert.Equal("", varTela.txtNome.Text)
+        varTela.btnFechar.PerformClick()
+        Processa()
+        Assert.True(varTela.IsDisposed OrElse Not varTela.Visible)
+    End Sub
+
 End Class
