@@ -9,9 +9,7 @@ Module mForms
         ''' </summary>
         Public Shared Sub Clear(varControle As Control)
             For Each varItem As Control In varControle.Controls
-                If TypeOf varItem Is PN_Text Then
-                    varItem.Text = ""
-                ElseIf TypeOf varItem Is TextBoxBase Then
+                If TypeOf varItem Is PN_Text OrElse TypeOf varItem Is TextBoxBase Then
                     varItem.Text = ""
                 ElseIf TypeOf varItem Is ComboBox Then
                     CType(varItem, ComboBox).SelectedIndex = -1

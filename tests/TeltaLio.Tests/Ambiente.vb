@@ -106,4 +106,14 @@ Module Ambiente
         Return Application.OpenForms.OfType(Of PN_Alert)().Any(Function(varAlerta) varAlerta.Controls.Find("lblMsg", True)(0).Text = varTexto)
     End Function
 
+    ''' <summary>
+    ''' The PDF's text as pdftotext reads it.
+    ''' </summary>
+    Public Function TextoPDF(varArquivo As String) As String
+        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & varArquivo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
+        Dim varTexto As String = varProcesso.StandardOutput.ReadToEnd()
+        varProcesso.WaitForExit()
+        Return varTexto
+    End Function
+
 End Module

@@ -106,11 +106,4 @@ Public Class EstoqueContasTests
         Assert.False(New Veltatia_PDF_Form().GeraPDF(varTela, IO.Path.Combine(varPasta, "nao-existe.html")))
     End Sub
 
-    Private Function TextoPDF(varArquivo As String) As String
-        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & varArquivo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
-        Dim varTexto As String = varProcesso.StandardOutput.ReadToEnd()
-        varProcesso.WaitForExit()
-        Return varTexto
-    End Function
-
 End Class

@@ -129,13 +129,6 @@ Public Class NFeTests
         Assert.Equal(varURL, Decodifica(varNFe.Conector.Path_DocumentoPDF, ZXing.BarcodeFormat.QR_CODE))
     End Sub
 
-    Public Shared Function TextoPDF(varArquivo As String) As String
-        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("pdftotext", "-enc UTF-8 -layout """ & varArquivo & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Text.Encoding.UTF8})
-        Dim varTexto As String = varProcesso.StandardOutput.ReadToEnd()
-        varProcesso.WaitForExit()
-        Return varTexto
-    End Function
-
     ''' <summary>
     ''' The text of the first code of that kind among the PDF's images (pdfimages, then ZXing).
     ''' </summary>
