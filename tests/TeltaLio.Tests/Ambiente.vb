@@ -79,20 +79,24 @@ Module Ambiente
     End Sub
 
     ''' <summary>
-    ''' Presses Enter on the next message box titled varTitulo; the task tells whether one came.
+    ''' Presses the button varBotao on each message box or dialog titled varTitulo that comes,
+    ''' varVezes at most; the function returned stops waiting and tells how many were answered.
     ''' </summary>
-    Public Function FechaMensagem(varTitulo As String) As Task(Of Boolean)
-        Return Task.Run(Function()
-                            For varI As Integer = 1 To 50
-                                Threading.Thread.Sleep(200)
-                                Dim varJanela As String = Xdotool("search --name ""^" & varTitulo & "$""")
-                                If varJanela <> "" Then
-                                    Xdotool("key --window " & varJanela.Split(CChar(vbLf))(0) & " Return")
-                                    Return True
-                                End If
-                            Next
-                            Return False
-                        End Function)
+    Public Function Responde(varTitulo As String, varBotao As String, Optional varVezes As Integer = 1) As Func(Of Integer)
+        Dim varRespondidas As Integer = 0
+        Dim varTimer As New Timer With {.Interval = 200}
+        AddHandler varTimer.Tick, Sub()
+                                      For Each varCaixa As Form In Application.OpenForms.Cast(Of Form).Where(Function(varF) varF.Text = varTitulo).ToList()
+                                          varCaixa.Controls.OfType(Of Button)().First(Function(varB) varB.Text = varBotao).PerformClick()
+                                          varRespondidas += 1
+                                          If varRespondidas = varVezes Then varTimer.Stop()
+                                      Next
+                                  End Sub
+        varTimer.Start()
+        Return Function()
+                   varTimer.Stop()
+                   Return varRespondidas
+               End Function
     End Function
 
     Public Function Xdotool(varArgumentos As String) As String

@@ -121,9 +121,9 @@ Public Class TelasCadastroTests
         varPrincipal.btnMGrupos.PerformClick()
         Processa()
         Dim varTela As fCadastroSimples = Telas.fCadastroSimples
-        Dim varMensagem As Task(Of Boolean) = FechaMensagem("Aviso")
+        Dim varMensagem As Func(Of Integer) = Responde("Aviso", "OK")
         varTela.btnGravar.PerformClick()
-        Assert.True(varMensagem.Result)
+        Assert.Equal(1, varMensagem())
         Assert.Equal("1", Valor("Select count(*) from usu_grupos"))
 
         Digita(varTela.txtDescricao, "Caixa")

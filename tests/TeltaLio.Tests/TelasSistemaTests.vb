@@ -53,9 +53,19 @@ Public Class TelasSistemaTests
     End Sub
 
     <Fact>
-    Sub Estoque_desmarcar_balancas_limpa_a_pasta()
-        Config_VeltaTia2("Filizola-PathD", "/tmp/balancas", False, True)
+    Sub Estoque_pasta_das_balancas_escolhida_e_desmarcada()
         Dim varTela As fConfig = AbreConfig()
+        varTela.btnAEstoque.PerformClick()
+        Assert.False(varTela.chkBalancas.Checked)
+        IO.Directory.CreateDirectory("/tmp/balancas")
+        varTela.fbd.SelectedPath = "/tmp/balancas"
+        Dim varDialogo As Func(Of Integer) = Responde("Browse For Folder", "OK")
+        varTela.btnFindGI.PerformClick()
+        Assert.Equal(1, varDialogo())
+        Assert.Equal("/tmp/balancas", Valor("Select Valor from configpn Where N_Terminal = '*' and Codigo = 'Filizola-PathD'"))
+
+        varTela.btnFechar.PerformClick()
+        varTela = AbreConfig()
         varTela.btnAEstoque.PerformClick()
         Assert.True(varTela.chkBalancas.Checked)
         Assert.Equal("/tmp/balancas", varTela.lblPathBalancas.Text)
@@ -88,9 +98,9 @@ Public Class TelasSistemaTests
         varTela.btnMigReceber.PerformClick()
         Assert.False(varTela.btnMigReceber.Visible)
         Assert.Equal(varAntes, Valor("Select count(*) from contas_rp"))
-        Dim varMensagem As Task(Of Boolean) = FechaMensagem("Aviso")
+        Dim varMensagem As Func(Of Integer) = Responde("Aviso", "No", 3)
         varTela.btnAMigracao.PerformClick()
-        Assert.True(varMensagem.Result)
+        Assert.Equal(1, varMensagem())
         Assert.Equal(varTela.TabPage2, varTela.tabAbas.SelectedTab)
         varTela.pnlMenuL.Visible = True
         varTela.btnMFechar.Visible = True
@@ -153,7 +163,11 @@ Public Class TelasSistemaTests
             "2024-07-06;Aluguel;x;202;Imóveis Ltda;900;x;DOC2;x;x;6;Aberto;x;",
             "2024-07-07;Agua;x;203;AGUA SA;80;x;DOC3;x;x;7;Pago;x;"})
         Dim varTela As fManutencao = AbreManutencao(Nothing)
-        varTela.tabAbas.SelectedTab = varTela.TabPage5
+        varTela.tabAbas.SelectedTab = varTela.TabPage1
+        Dim varMensagem As Func(Of Integer) = Responde("Aviso", "Yes", 3)
+        varTela.btnImportar.PerformClick()
+        Assert.Equal(3, varMensagem())
+        Assert.Equal(varTela.TabPage5, varTela.tabAbas.SelectedTab)
         varTela.btnCSVContaPagar.PerformClick()
         Assert.Equal("OK", varTela.lblStatus.Text)
         Assert.Equal("000002", Valor("Select Codigo from clientes Where Nome = 'Imoveis Ltda'"))
