@@ -72,9 +72,10 @@ Public Class cDown
             Next
         Else
             Dim varfileInfo As New FileInfo(varArquivoDestino)
-            Dim varSize As Long = varfileInfo.Length
-            ' A file of zero bytes counts as a failed download.
-            If varSize = 0 Then
+            ' A download that failed leaves no file, and a file of zero bytes counts as failed too.
+            If Not varfileInfo.Exists Then
+                varDownCompleto = False
+            ElseIf varfileInfo.Length = 0 Then
                 varDownCompleto = False
                 varArquivo = ""
                 For varI As Integer = 1 To 5 ' tenta 5 vezes ... se não conseguir ... acabou

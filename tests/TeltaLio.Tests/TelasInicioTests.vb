@@ -108,4 +108,20 @@ Public Class TelasInicioTests
         Assert.Equal("-", ConfigGet(varIni, "Veltatia", "CNPJ", ""))
     End Sub
 
+    <Fact>
+    Sub Instalar_servidor_sem_download_avisa()
+        Dim varTerminal As fTerminal = Telas.fTerminal
+        varTerminal.Show()
+        varTerminal.tabAbas.SelectedTab = varTerminal.TabPage2
+        Assert.False(varTerminal.btnServidor.Visible)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(varTerminal.Label14, {EventArgs.Empty})
+        Assert.True(varTerminal.btnServidor.Visible)
+        Dim varConfirma As Func(Of Integer) = Responde("Confirmação IMPORTANTE", "Yes")
+        Dim varAviso As Func(Of Integer) = Responde("Aviso", "OK")
+        varTerminal.btnServidor.PerformClick()
+        Assert.Equal(1, varConfirma())
+        Assert.Equal(1, varAviso())
+        Assert.Equal("**Erro : servidor NÃO instalado.", varTerminal.lblStatus.Text)
+    End Sub
+
 End Class
