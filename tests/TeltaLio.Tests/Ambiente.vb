@@ -99,6 +99,21 @@ Module Ambiente
                End Function
     End Function
 
+    ''' <summary>
+    ''' Presses Enter on a window titled varTitulo of another process; tells whether one came.
+    ''' </summary>
+    Public Function FechaJanela(varTitulo As String) As Boolean
+        For varI As Integer = 1 To 100
+            Threading.Thread.Sleep(200)
+            Dim varJanela As String = Xdotool("search --name ""^" & varTitulo & "$""")
+            If varJanela <> "" Then
+                Xdotool("key --window " & varJanela.Split(CChar(vbLf))(0) & " Return")
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
     Public Function Xdotool(varArgumentos As String) As String
         Dim varProcesso As Process = Process.Start(New ProcessStartInfo("xdotool", varArgumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim varSaida As String = varProcesso.StandardOutput.ReadToEnd().Trim()

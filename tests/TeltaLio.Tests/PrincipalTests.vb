@@ -76,14 +76,7 @@ Public Class PrincipalTests
         Next
         IO.File.SetLastWriteTime(IO.Path.Combine(varPasta, "TeltaLio.exe"), Date.Now.AddDays(-60))
         Dim varProcesso As Process = Process.Start(New ProcessStartInfo("bash", "-c ""mono TeltaLio.exe > saida.txt 2>&1""") With {.WorkingDirectory = varPasta, .UseShellExecute = False})
-        Dim varJanela As String = ""
-        For varI As Integer = 1 To 100
-            Threading.Thread.Sleep(200)
-            varJanela = Xdotool("search --name ""^Aviso$""")
-            If varJanela <> "" Then Exit For
-        Next
-        Assert.True(varJanela <> "", IO.File.ReadAllText(IO.Path.Combine(varPasta, "saida.txt")))
-        Xdotool("key --window " & varJanela.Split(CChar(vbLf))(0) & " Return")
+        Assert.True(FechaJanela("Aviso"), IO.File.ReadAllText(IO.Path.Combine(varPasta, "saida.txt")))
         Assert.True(varProcesso.WaitForExit(15000))
         Assert.Equal("", Xdotool("search --name ""Identifica""").Trim())
     End Sub

@@ -124,4 +124,16 @@ Public Class TelasInicioTests
         Assert.Equal("**Erro : servidor NÃO instalado.", varTerminal.lblStatus.Text)
     End Sub
 
+    <Fact>
+    Sub Salvar_grava_servidor_e_banco_no_ini()
+        ' Salvar ends the program, so Filho presses it in a second process on this folder's ini.
+        Dim varIni As String = App_Path() & "\Veltatia.ini"
+        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("mono", "TeltaLio.Tests.exe salvar 127.0.0.1 " & BancoTeste) With {.WorkingDirectory = App_Path(), .UseShellExecute = False})
+        Assert.True(FechaJanela("Aviso"))
+        Assert.True(varProcesso.WaitForExit(15000))
+        Assert.Equal("127.0.0.1", ConfigGet(varIni, "Veltatia", "IPServidor", ""))
+        Assert.Equal(BancoTeste, ConfigGet(varIni, "Veltatia", "BDCliente", ""))
+        Assert.True(New cBancoDados(Nothing).OpenBD(""))
+    End Sub
+
 End Class
