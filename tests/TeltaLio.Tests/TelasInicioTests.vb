@@ -71,6 +71,13 @@ Public Class TelasInicioTests
     End Sub
 
     <Fact>
+    Sub Encerrar_pergunta_e_no_sim_termina()
+        Dim varProcesso As Process = Filho.Inicia("encerrar")
+        Assert.True(varProcesso.WaitForExit(20000))
+        Assert.Equal(0, varProcesso.ExitCode)
+    End Sub
+
+    <Fact>
     Sub Aviso_de_conta_e_pagar_depois()
         Executa("Delete from configpn")
         vgNTerminal = "001"
@@ -128,7 +135,7 @@ Public Class TelasInicioTests
     Sub Salvar_grava_servidor_e_banco_no_ini()
         ' Salvar ends the program, so Filho presses it in a second process on this folder's ini.
         Dim varIni As String = App_Path() & "\Veltatia.ini"
-        Dim varProcesso As Process = Process.Start(New ProcessStartInfo("mono", "TeltaLio.Tests.exe salvar 127.0.0.1 " & BancoTeste) With {.WorkingDirectory = App_Path(), .UseShellExecute = False})
+        Dim varProcesso As Process = Filho.Inicia("salvar 127.0.0.1 " & BancoTeste)
         Assert.True(FechaJanela("Aviso"))
         Assert.True(varProcesso.WaitForExit(15000))
         Assert.Equal("127.0.0.1", ConfigGet(varIni, "Veltatia", "IPServidor", ""))
