@@ -4,7 +4,9 @@
 ''' "salvar server database" shows the terminal form as a failed connection at the start leaves
 ''' it, types the server and database and presses Salvar;
 ''' "encerrar" presses the home's Encerrar twice, answering No and then Yes; it exits with 2 when
-''' No did not keep the program and 1 when Yes did not end it.
+''' No did not keep the program and 1 when Yes did not end it;
+''' "deslogar", started by faketime before 12:25, signs an attendant in on the home and runs its
+''' clock past 12:25; it exits with 0 when the attendant was logged out once.
 ''' </summary>
 Module Filho
 
@@ -34,11 +36,30 @@ Module Filho
                 Responde("Encerramento", "Yes")
                 varInicio.btnEncerrar.PerformClick()
                 Environment.Exit(1)
+            Case "deslogar"
+                Dim varPrincipal As fPrincipal = varTelas.fPrincipal
+                varPrincipal.Show()
+                varPrincipal.btnMHome.PerformClick()
+                Dim varInicio As fBodyAInicio = varTelas.fBodyAInicio
+                varInicio.cboAtendente.Items.Add("Maria")
+                varInicio.cboAtendente.SelectedIndex = 0
+                varInicio.btnEntrar.PerformClick()
+                Dim varFim As Date = Date.Today.AddHours(12).AddMinutes(25).AddSeconds(3)
+                Do While Date.Now < varFim
+                    Processa()
+                Loop
+                Dim varLinhas As Integer = varInicio.lstAtividades.Items.Cast(Of Object).Count(Function(varItem) varItem.ToString().EndsWith(" - Auto deslogado"))
+                Environment.Exit(If(varLinhas = 1 AndAlso Not varPrincipal.btnMWhats.Enabled AndAlso Not varPrincipal.btnMSIWeb.Enabled AndAlso varInicio.Visible, 0, 1))
         End Select
     End Sub
 
-    Public Function Inicia(varArgumentos As String) As Process
-        Return Process.Start(New ProcessStartInfo("mono", "TeltaLio.Tests.exe " & varArgumentos) With {.WorkingDirectory = App_Path(), .UseShellExecute = False})
+    ''' <summary>
+    ''' Starts the second process; with varHora, its clock starts at that time today.
+    ''' </summary>
+    Public Function Inicia(varArgumentos As String, Optional varHora As String = Nothing) As Process
+        Dim varComando As String = "mono TeltaLio.Tests.exe " & varArgumentos
+        If varHora <> "" Then varComando = "faketime """ & Date.Today.ToString("yyyy-MM-dd ") & varHora & """ " & varComando
+        Return Process.Start(New ProcessStartInfo("bash", "-c '" & varComando & "'") With {.WorkingDirectory = App_Path(), .UseShellExecute = False})
     End Function
 
 End Module

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Home, WhatsApp, vendor panel and terminal identification, as the main window opens them; the
 ''' billing and licence answers come from the web stand-in.
@@ -44,18 +42,9 @@ Public Class TelasInicioTests
 
     <Fact>
     Sub Logout_automatico_uma_vez()
-        Dim varPrincipal As fPrincipal = Telas.fPrincipal
-        Dim varInicio As fBodyAInicio = Telas.fBodyAInicio
-        varPrincipal.btnMWhats.Enabled = True
-        varPrincipal.btnMSIWeb.Enabled = True
-        Dim varDesloga As MethodInfo = GetType(fBodyAInicio).GetMethod("Desloga", BindingFlags.NonPublic Or BindingFlags.Instance)
-        varDesloga.Invoke(varInicio, Nothing)
-        varDesloga.Invoke(varInicio, Nothing)
-        Processa()
-        Assert.Equal(1, varInicio.lstAtividades.Items.Cast(Of Object).Count(Function(varItem) varItem.ToString().EndsWith("Auto deslogado")))
-        Assert.False(varPrincipal.btnMWhats.Enabled)
-        Assert.False(varPrincipal.btnMSIWeb.Enabled)
-        Assert.True(varInicio.Visible)
+        Dim varProcesso As Process = Filho.Inicia("deslogar", "12:24:58")
+        Assert.True(varProcesso.WaitForExit(30000))
+        Assert.Equal(0, varProcesso.ExitCode)
     End Sub
 
     <Fact>
