@@ -41,6 +41,22 @@ Public Class TelasInicioTests
     End Sub
 
     <Fact>
+    Sub Contatos_demais_mostram_lancar_cada_vez_mais_forte()
+        Dim varPrincipal As fPrincipal = Telas.fPrincipal
+        Dim varWhats As fBodyWhats = Telas.fBodyWhats
+        varPrincipal.Show()
+        varPrincipal.lstContatos.Items.Clear()
+        For varN As Integer = 1 To 21
+            varWhats.lblContato.Text = "Contato " & varN.ToString("00")
+            Assert.Equal(varN > 10, varPrincipal.lblLancar.Visible)
+            If varN = 11 Then Assert.Equal(11, varPrincipal.lblLancar.Font.Size)
+            If varN = 16 Then Assert.Equal(Color.Yellow, varPrincipal.lblLancar.ForeColor)
+        Next
+        Assert.Equal(Color.Yellow, varPrincipal.lblLancar.BackColor)
+        Assert.Equal(Color.FireBrick, varPrincipal.lblLancar.ForeColor)
+    End Sub
+
+    <Fact>
     Sub Logout_automatico_uma_vez()
         Dim varProcesso As Process = Filho.Inicia("deslogar", "12:24:58")
         Assert.True(varProcesso.WaitForExit(30000))
