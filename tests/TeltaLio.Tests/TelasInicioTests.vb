@@ -76,6 +76,20 @@ Public Class TelasInicioTests
     End Sub
 
     <Fact>
+    Sub Painel_abre_o_terminal_que_so_se_esconde()
+        Dim varPainel As fBodyVeltatia = Telas.fBodyVeltatia
+        cForms.openChildForm(varPainel)
+        Processa()
+        varPainel.btnTerminal.PerformClick()
+        Processa()
+        Dim varTerminal As fTerminal = Telas.fTerminal
+        Assert.True(varTerminal.Visible)
+        Assert.False(varTerminal.btnAEncerrar.Visible)
+        varTerminal.btnFechar.PerformClick()
+        Assert.False(varTerminal.Visible)
+    End Sub
+
+    <Fact>
     Sub Encerrar_pergunta_e_no_sim_termina()
         Dim varProcesso As Process = Filho.Inicia("encerrar")
         Assert.True(varProcesso.WaitForExit(20000))
