@@ -5,6 +5,8 @@
 ''' it, types the server and database and presses Salvar;
 ''' "encerrar" presses the home's Encerrar twice, answering No and then Yes; it exits with 2 when
 ''' No did not keep the program and 1 when Yes did not end it;
+''' "identificar" starts the terminal identification with no CNPJ registered and closes the form
+''' it opens; it exits with 1 when closing did not end the program;
 ''' "deslogar", started by faketime before 12:25, signs an attendant in on the home and runs its
 ''' clock past 12:25; it exits with 0 when the attendant was logged out once.
 ''' </summary>
@@ -35,6 +37,12 @@ Module Filho
                 If varNao() <> 1 OrElse Not varInicio.Visible Then Environment.Exit(2)
                 Responde("Encerramento", "Yes")
                 varInicio.btnEncerrar.PerformClick()
+                Environment.Exit(1)
+            Case "identificar"
+                Dim varTerminal As fTerminal = varTelas.fTerminal
+                ConfigSet(App_Path() & "\Veltatia.ini", "Veltatia", "CNPJ", cFuncoes.Cripto("*semcnpj*"))
+                NoModal(varTerminal, Sub() varTerminal.btnFechar.PerformClick())
+                varTerminal.Identifica_Terminal(New Label)
                 Environment.Exit(1)
             Case "deslogar"
                 Dim varPrincipal As fPrincipal = varTelas.fPrincipal

@@ -120,6 +120,13 @@ Public Class TelasInicioTests
     End Sub
 
     <Fact>
+    Sub Inicio_sem_cnpj_pede_e_fechar_termina()
+        Dim varProcesso As Process = Filho.Inicia("identificar")
+        Assert.True(varProcesso.WaitForExit(20000))
+        Assert.Equal(0, varProcesso.ExitCode)
+    End Sub
+
+    <Fact>
     Sub Registro_recusado_e_cnpj_errado()
         Dim varIni As String = App_Path() & "\Veltatia.ini"
         ConfigSet(varIni, "Veltatia", "CNPJ", "-")
