@@ -8,7 +8,8 @@
 ''' "identificar" starts the terminal identification with no CNPJ registered and closes the form
 ''' it opens; it exits with 1 when closing did not end the program;
 ''' "deslogar", started by faketime before 12:25, signs an attendant in on the home and runs its
-''' clock past 12:25; it exits with 0 when the attendant was logged out once.
+''' clock past 12:25; it exits with 0 when the clock shows the time and the attendant was logged
+''' out once.
 ''' </summary>
 Module Filho
 
@@ -57,7 +58,7 @@ Module Filho
                     Processa()
                 Loop
                 Dim varLinhas As Integer = varInicio.lstAtividades.Items.Cast(Of Object).Count(Function(varItem) varItem.ToString().EndsWith(" - Auto deslogado"))
-                Environment.Exit(If(varLinhas = 1 AndAlso Not varPrincipal.btnMWhats.Enabled AndAlso Not varPrincipal.btnMSIWeb.Enabled AndAlso varInicio.Visible, 0, 1))
+                Environment.Exit(If(varLinhas = 1 AndAlso Not varPrincipal.btnMWhats.Enabled AndAlso Not varPrincipal.btnMSIWeb.Enabled AndAlso varInicio.Visible AndAlso CDate(varInicio.lblHora.Text) > varFim.AddSeconds(-3), 0, 1))
         End Select
     End Sub
 
