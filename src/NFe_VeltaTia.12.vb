@@ -60,7 +60,7 @@ Partial Public Class NFe_VeltaTia
                 .ValorTotalServicos += nfsItem.ValorServico
                 .ValorBaseCalculo += nfsItem.ValorServico
 
-                .ValorTotalISSQN = nfsItem.ISSQNValor
+                .ValorTotalISSQN += nfsItem.ISSQNValor
 
                 ' With withholding, ISS moves from net to retained, e.g. 1000.00 at 5% gives 50.00
                 ' retained and 950.00 net.
@@ -193,6 +193,8 @@ Partial Public Class NFe_VeltaTia
             'Serviço
             Dim nsItem As New NFeServico
             nsItem.ValorServico = Convert.ToDouble(xNode.SelectSingleNode("DeclaracaoPrestacaoServico/InfDeclaracaoPrestacaoServico/Servico/Valores/ValorServicos").InnerText.ToString.Replace(".", ","))
+            Me.NFeTotalizador.ValorTotalServicos = xNode.SelectSingleNode("DeclaracaoPrestacaoServico/InfDeclaracaoPrestacaoServico/Servico/Valores/ValorServicos").InnerText.ToString
+            Me.NFeTotalizador.ValorTotalNota = Me.NFeTotalizador.ValorTotalServicos
             nsItem.CNAE = xNode.SelectSingleNode("DeclaracaoPrestacaoServico/InfDeclaracaoPrestacaoServico/Servico/CodigoCnae").InnerText.ToString
             nsItem.CodigoServicoMun = xNode.SelectSingleNode("DeclaracaoPrestacaoServico/InfDeclaracaoPrestacaoServico/Servico/CodigoTributacaoMunicipio").InnerText.ToString
             nsItem.Descricao = xNode.SelectSingleNode("DeclaracaoPrestacaoServico/InfDeclaracaoPrestacaoServico/Servico/Discriminacao").InnerText.ToString

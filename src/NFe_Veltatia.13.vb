@@ -117,6 +117,7 @@ Partial Public Class NFe_VeltaTia
 
             'for cada produto dentro do XML
             NFeProdutos = New List(Of NFeProduto)
+            NFeTotalizador.ValorTributoAproximado = "0,00"
             ' XPath positions start at 1. The loop stops at the first det that has no xProd.
             Dim i As Integer = 1
             Do While True
@@ -163,8 +164,8 @@ Partial Public Class NFe_VeltaTia
 
 
                     'Captura valor dos tributos aproximados
-                    nModel = docXML.SelectSingleNode(myNodeName & "nfe:NFe/nfe:infNFe/nfe:det[" & i & "]/nfe:prod/nfe:vTotTrib", nsManager)
-                    If nModel IsNot Nothing Then NFeTotalizador.ValorTributoAproximado = cFormat.Moeda(nModel.InnerText.ToString().Replace(".", ","), "")
+                    nModel = docXML.SelectSingleNode(myNodeName & "nfe:NFe/nfe:infNFe/nfe:det[" & i & "]/nfe:imposto/nfe:vTotTrib", nsManager)
+                    If nModel IsNot Nothing Then NFeTotalizador.ValorTributoAproximado = cFormat.Moeda(CDbl(NFeTotalizador.ValorTributoAproximado) + CDbl(nModel.InnerText.ToString().Replace(".", ",")), "")
 
                     nModel = docXML.SelectSingleNode(myNodeName & "nfe:NFe/nfe:infNFe/nfe:det[" & i & "]/nfe:infAdProd", nsManager)
                     If nModel IsNot Nothing Then nProduto.ComplementoProduto = nModel.InnerText

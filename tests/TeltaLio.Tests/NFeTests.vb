@@ -126,6 +126,7 @@ Public Class NFeTests
         For Each varEsperado As String In {"Caneta azul", "Borracha branca", "Dinheiro", "Cartão de Crédito", "8,00"}
             Assert.Contains(varEsperado, varTexto)
         Next
+        Assert.Matches("12\.741 /2012\)\s+1,35", varTexto)
         Assert.Equal(varURL, Decodifica(varNFe.Conector.Path_DocumentoPDF, ZXing.BarcodeFormat.QR_CODE))
     End Sub
 
@@ -181,10 +182,24 @@ Public Class NFeTests
         varNFSe.Conector.Path_DocumentoPDF = IO.Path.Combine(vPasta, "nfse.pdf")
         varNFSe.GeraNFSePDF()
         Dim varTexto As String = TextoPDF(varNFSe.Conector.Path_DocumentoPDF)
-        Assert.Matches("Valor Total da Nota \(R\$\)\s+20,00\s+0\s+0\s+980,00", varTexto)
+        Assert.Matches("Alíquota \(%\)\s+1000,00", varTexto)
+        Assert.Matches("Valor Total da Nota \(R\$\)\s+20,00\s+0\s+0\s+980,00\s+1000,00", varTexto)
         For Each varEsperado As String In {"RPS número 31", "Comercial Pampa SA", "Desenvolvimento de sistema de vendas", "1000,00", "980,00"}
             Assert.Contains(varEsperado, varTexto)
         Next
+    End Sub
+
+    <Fact>
+    Sub Nfse_enviada_soma_o_iss_dos_servicos()
+        Dim varNFSe As New NFe_VeltaTia
+        varNFSe.Conector.Path_Conector = vPasta
+        varNFSe.NFeIDE.RPSNumero = "32"
+        varNFSe.NFeEmitente.ISSQNPercentual = 3
+        varNFSe.NFeDestinatario.CPF = "45.997.418/0001-53"
+        varNFSe.NFeServicos.Add(New NFeServico With {.ValorServico = 1800})
+        varNFSe.NFeServicos.Add(New NFeServico With {.ValorServico = 650})
+        Assert.True(varNFSe.GeraXML_NFSe())
+        Assert.Equal("73.50", XDocument.Load(IO.Path.Combine(vPasta, "Entrada", "PNXmls", "Transmissao", "NFSe-000032.xml"))...<ValISS>.Value)
     End Sub
 
     <Fact>
