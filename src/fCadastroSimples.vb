@@ -77,6 +77,7 @@ Public Class fCadastroSimples
     End Sub
     Private Sub Limpa_Tela()
         mForms.cForms.Clear(Me)
+        lblID.Text = ""
     End Sub
     Sub Procura_Registro()
         Dim vlID As String = txtCodigo.Text

@@ -137,7 +137,9 @@ Public Class TelasCadastroTests
         Digita(varTela.txtDescricao, "Caixa Central")
         varTela.btnGravar.PerformClick()
         Assert.Equal("Caixa Central", Valor("Select Grupo from usu_grupos Where Codigo = '002'"))
-        Assert.Equal("2", Valor("Select count(*) from usu_grupos"))
+        Digita(varTela.txtDescricao, "Estoque")
+        varTela.btnGravar.PerformClick()
+        Assert.Equal("001 Balcão;002 Caixa Central;003 Estoque", Valor("Select group_concat(concat_ws(' ', Codigo, Grupo) order by Id separator ';') from usu_grupos"))
     End Sub
 
     <Fact>
