@@ -16,6 +16,15 @@ Public Class cBancoDados
     Private vAdapter As MySqlDataAdapter
     Private vTabela As DataTable
     Private vRowID As Integer = 0
+    Private Shared vAbertas As New List(Of MySqlConnection)
+
+    ''' <summary>
+    ''' The connections still open are closed when the process ends (End), before their finalizers
+    ''' would close them while the runtime is shutting down, which fails under Mono.
+    ''' </summary>
+    Shared Sub New()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() vAbertas.ForEach(Sub(varConexao) varConexao.Close())
+    End Sub
 
     Public Sub New(varConnectionString As String)
         If Not IsNothing(varConnectionString) Then vConnectionString = varConnectionString
@@ -34,6 +43,7 @@ Public Class cBancoDados
         Try
             vConexao = New MySqlConnection(varConexao)
             vConexao.Open()
+            vAbertas.Add(vConexao)
             Return True
         Catch ex As Exception
             vConexao = Nothing
@@ -152,7 +162,7 @@ Public Class cBancoDados
     End Function
 
     Public Sub Dispose()
-        If Not IsNothing(vConexao) Then vConexao.Close()
+        If Not IsNothing(vConexao) Then vConexao.Close() : vAbertas.Remove(vConexao)
         vConexao = Nothing
         vTransacao = Nothing
     End Sub

@@ -15,9 +15,6 @@ Module Filho
 
     Sub Main(varArgumentos As String())
         Ambiente.Prepara()
-        ' The connection's finalizer at exit would start MySql.Data's pool manager, which Mono
-        ' refuses while shutting down (exit code 255): start it now.
-        MySql.Data.MySqlClient.MySqlConnection.ClearAllPools()
         Dim varTelas As Object = Global.TeltaLio.My.MyProject.Forms
         Select Case varArgumentos(0)
             Case "salvar"

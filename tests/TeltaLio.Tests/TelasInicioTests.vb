@@ -164,6 +164,7 @@ Public Class TelasInicioTests
         Dim varProcesso As Process = Filho.Inicia("salvar 127.0.0.1 " & BancoTeste)
         Assert.True(FechaJanela("Aviso"))
         Assert.True(varProcesso.WaitForExit(15000))
+        Assert.Equal(0, varProcesso.ExitCode)
         Assert.Equal("127.0.0.1", ConfigGet(varIni, "Veltatia", "IPServidor", ""))
         Assert.Equal(BancoTeste, ConfigGet(varIni, "Veltatia", "BDCliente", ""))
         Assert.True(New cBancoDados(Nothing).OpenBD(""))
