@@ -27,8 +27,18 @@ banco() {
   carrega_banco gdmodelo2 src/Banco/veltatia.sql stubs/gdmodelo2.sql
 }
 
+certificado() {  # $1 folder: the WhatsApp Web stand-in's certificate there, trusted by this machine (Mono too)
+  local c=/usr/local/share/ca-certificates/teltalio-whatsapp.crt
+  [ -f "$1/whatsapp.pfx" ] && cmp -s "$1/whatsapp.crt" $c && return
+  openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=web.whatsapp.com" -addext "subjectAltName=DNS:web.whatsapp.com" \
+    -keyout "$1/whatsapp.key" -out "$1/whatsapp.crt" 2>/dev/null
+  openssl pkcs12 -export -legacy -passout pass: -inkey "$1/whatsapp.key" -in "$1/whatsapp.crt" -out "$1/whatsapp.pfx"
+  cp "$1/whatsapp.crt" $c && update-ca-certificates >/dev/null 2>&1
+}
+
 standin() {
   dotnet build stubs/WebStandIn -v q -nologo >/dev/null
+  certificado stubs/WebStandIn/bin/Debug/net48
   if ! (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null; then
     nohup mono stubs/WebStandIn/bin/Debug/net48/WebStandIn.exe $PORT > /tmp/webstandin.log 2>&1 &
     for _ in $(seq 1 50); do (exec 3<>/dev/tcp/127.0.0.1/$PORT) 2>/dev/null && break; sleep 0.2; done

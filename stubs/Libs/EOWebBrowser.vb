@@ -1,34 +1,24 @@
-' Stand-in for EO.WebBrowser / EO.WinForm (a browser engine is not rebuilt): WebView.Url loads the
-' page's HTML with WebClient where it can, and GetDOMWindow().document.body.innerHTML hands it back.
+' Stand-in for EO.WebBrowser / EO.WinForm (a browser engine is not rebuilt): WebView.Url names the
+' page; GetDOMWindow() reads its HTML again with WebClient each time, as a browser's DOM is the page
+' as it is now, and document.body.innerHTML hands it back ("" when it can't be read).
 Namespace EO.WebBrowser
 
     Public Class WebView
-        Private vUrl As String
-        Private vHTML As String = ""
-
         Public Property Title As String
         Public Property ObjectForScripting As Object
         Public Property InputMsgFilter As Object
 
         Public Property Url As String
-            Get
-                Return vUrl
-            End Get
-            Set(value As String)
-                vUrl = value
-                Try
-                    Using varWeb As New System.Net.WebClient
-                        varWeb.Encoding = System.Text.Encoding.UTF8
-                        vHTML = varWeb.DownloadString(value)
-                    End Using
-                Catch ex As Exception
-                    vHTML = ""
-                End Try
-            End Set
-        End Property
 
         Public Function GetDOMWindow() As DOM.Window
-            Return New DOM.Window(vHTML)
+            Try
+                Using varWeb As New System.Net.WebClient
+                    varWeb.Encoding = System.Text.Encoding.UTF8
+                    Return New DOM.Window(varWeb.DownloadString(Url))
+                End Using
+            Catch ex As Exception
+                Return New DOM.Window("")
+            End Try
         End Function
     End Class
 

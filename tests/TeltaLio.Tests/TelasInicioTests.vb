@@ -23,20 +23,35 @@ Public Class TelasInicioTests
         Return varCondicao()
     End Function
 
+    ''' <summary>
+    ''' Opens the conversation on the WhatsApp Web stand-in ("" closes it), as a person trying it does.
+    ''' </summary>
+    Private Sub AbreConversa(varNome As String)
+        Using varWeb As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
+            varWeb.UploadString(Environment.GetEnvironmentVariable("http_proxy") & "/_standin/whatsapp", varNome)
+        End Using
+    End Sub
+
     <Fact>
-    Sub Whats_le_o_nome_do_contato_da_pagina()
-        Dim varPagina As String = IO.Path.Combine(IO.Path.GetTempPath(), "whats-teste.html")
-        IO.File.WriteAllText(varPagina, "<html><body><div id=""side""><span>Conversas</span></div>" &
-            "<div id=""main""><header><span>foto</span><span>Maria Silva</span></header><div>Oi</div></div></body></html>")
+    Sub Whats_lista_cada_conversa_aberta_uma_vez()
         Dim varPrincipal As fPrincipal = Telas.fPrincipal
-        varPrincipal.lstContatos.Items.Clear()
-        Dim varWhats As fBodyWhats = Telas.fBodyWhats
-        cForms.openChildForm(varWhats)
+        varPrincipal.Show()
+        varPrincipal.btnMHome.PerformClick()
         Processa()
-        varWhats.WebView1.Url = New Uri(varPagina).AbsoluteUri
-        Assert.True(Espera(Function() varWhats.btnContato.Text = "Whats - Maria Silva", 4))
-        Espera(Function() False, 1.5)
-        Assert.Equal(1, varPrincipal.lstContatos.Items.Cast(Of Object).Count(Function(varItem) varItem.ToString().EndsWith(" - Maria Silva")))
+        Dim varInicio As fBodyAInicio = Telas.fBodyAInicio
+        varInicio.cboAtendente.Items.Add("Maria")
+        varInicio.cboAtendente.SelectedIndex = 0
+        varInicio.btnEntrar.PerformClick()
+        varPrincipal.lstContatos.Items.Clear()
+        varPrincipal.btnMWhats.PerformClick()
+        Processa()
+        Dim varWhats As fBodyWhats = Telas.fBodyWhats
+        For Each varNome As String In {"Ana Lima", "Bruno Dias", "Ana Lima"}
+            AbreConversa(varNome)
+            Assert.True(Espera(Function() varWhats.btnContato.Text = "Whats - " & varNome, 5))
+        Next
+        AbreConversa("")
+        Assert.Equal("Ana Lima|Bruno Dias", String.Join("|", varPrincipal.lstContatos.Items.Cast(Of String).Select(Function(varItem) varItem.Substring(11))))
         Assert.False(varPrincipal.lblLancar.Visible)
     End Sub
 
