@@ -27,13 +27,15 @@ banco() {
   carrega_banco gdmodelo2 src/Banco/veltatia.sql stubs/gdmodelo2.sql
 }
 
-certificado() {  # $1 folder: the WhatsApp Web stand-in's certificate there, trusted by this machine (Mono too)
-  local c=/usr/local/share/ca-certificates/teltalio-whatsapp.crt
-  [ -f "$1/whatsapp.pfx" ] && cmp -s "$1/whatsapp.crt" $c && return
-  openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=web.whatsapp.com" -addext "subjectAltName=DNS:web.whatsapp.com" \
-    -keyout "$1/whatsapp.key" -out "$1/whatsapp.crt" 2>/dev/null
-  openssl pkcs12 -export -legacy -passout pass: -inkey "$1/whatsapp.key" -in "$1/whatsapp.crt" -out "$1/whatsapp.pfx"
-  cp "$1/whatsapp.crt" $c && update-ca-certificates >/dev/null 2>&1
+certificado() {  # $1 folder: the WhatsApp Web stand-in's certificate, made once for this machine, which trusts it (Mono too)
+  local k=/etc/ssl/private/teltalio-whatsapp.key c=/usr/local/share/ca-certificates/teltalio-whatsapp.crt
+  if [ ! -f $k ] || [ ! -f $c ]; then
+    # a subject of its own: Mono finds the issuer in its store by subject, and keeps certificates made before
+    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=web.whatsapp.com/O=TeltaLio stand-in $(date +%s)" \
+      -addext "subjectAltName=DNS:web.whatsapp.com" -keyout $k -out $c 2>/dev/null
+    update-ca-certificates >/dev/null 2>&1
+  fi
+  openssl pkcs12 -export -legacy -passout pass: -inkey $k -in $c -out "$1/whatsapp.pfx"
 }
 
 standin() {
