@@ -57,6 +57,21 @@ Module Ambiente
     Private vUltimaAtiva As Form
 
     ''' <summary>
+    ''' Opens the home from the main window and signs the attendant in there, as a user does.
+    ''' </summary>
+    Public Function EntraAtendente(varNome As String) As fBodyAInicio
+        Dim varPrincipal As fPrincipal = Global.TeltaLio.My.MyProject.Forms.fPrincipal
+        varPrincipal.Show()
+        varPrincipal.btnMHome.PerformClick()
+        Processa()
+        Dim varInicio As fBodyAInicio = Global.TeltaLio.My.MyProject.Forms.fBodyAInicio
+        varInicio.cboAtendente.Items.Add(varNome)
+        varInicio.cboAtendente.SelectedIndex = 0
+        varInicio.btnEntrar.PerformClick()
+        Return varInicio
+    End Function
+
+    ''' <summary>
     ''' Types the text into the field and presses Enter, as a user does.
     ''' </summary>
     Public Sub Digita(varCampo As PN_Text, varTexto As String)

@@ -44,12 +44,7 @@ Module Filho
                 Environment.Exit(1)
             Case "deslogar"
                 Dim varPrincipal As fPrincipal = varTelas.fPrincipal
-                varPrincipal.Show()
-                varPrincipal.btnMHome.PerformClick()
-                Dim varInicio As fBodyAInicio = varTelas.fBodyAInicio
-                varInicio.cboAtendente.Items.Add("Maria")
-                varInicio.cboAtendente.SelectedIndex = 0
-                varInicio.btnEntrar.PerformClick()
+                Dim varInicio As fBodyAInicio = EntraAtendente("Maria")
                 Dim varFim As Date = Date.Today.AddHours(12).AddMinutes(25).AddSeconds(3)
                 Do While Date.Now < varFim
                     Processa()

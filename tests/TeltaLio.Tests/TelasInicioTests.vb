@@ -35,13 +35,7 @@ Public Class TelasInicioTests
     <Fact>
     Sub Whats_lista_cada_conversa_aberta_uma_vez()
         Dim varPrincipal As fPrincipal = Telas.fPrincipal
-        varPrincipal.Show()
-        varPrincipal.btnMHome.PerformClick()
-        Processa()
-        Dim varInicio As fBodyAInicio = Telas.fBodyAInicio
-        varInicio.cboAtendente.Items.Add("Maria")
-        varInicio.cboAtendente.SelectedIndex = 0
-        varInicio.btnEntrar.PerformClick()
+        EntraAtendente("Maria")
         varPrincipal.lstContatos.Items.Clear()
         varPrincipal.btnMWhats.PerformClick()
         Processa()
