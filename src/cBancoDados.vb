@@ -41,6 +41,7 @@ Public Class cBancoDados
                                        ConfigGet(varIni, "Veltatia", "Usuario", "veltatia"), ConfigGet(varIni, "Veltatia", "Senha", "veltatia"))
         End If
         Try
+            vAbertas.Remove(vConexao)
             vConexao = New MySqlConnection(varConexao)
             vConexao.Open()
             vAbertas.Add(vConexao)
