@@ -13,7 +13,7 @@ Module Whatsapp
         End If
         If varUri.Host <> "web.whatsapp.com" Then Return Nothing
         Dim varMain As String = ""
-        If vConversa <> "" Then varMain = "<div id=""main""><header><span data-icon=""default-user""></span><span>" & Net.WebUtility.HtmlEncode(vConversa) & "</span></header><div>Mensagens</div></div>"
+        If vConversa <> "" Then varMain = "<div id=""main""><header><span data-icon=""default-user""></span><span>" & vConversa.Replace("&", "&amp;").Replace("<", "&lt;").Replace(">", "&gt;") & "</span></header><div>Mensagens</div></div>"
         Return New Resposta("200 OK", "text/html; charset=utf-8", "<html><body><div id=""side""><span>Conversas</span></div>" & varMain & "</body></html>")
     End Function
 
