@@ -76,6 +76,7 @@ Public Class Conector
         If varWS.ExecutaWSe(10000) Then
 
             Retorno_WS = cXML.XmlDocument2XDocument(varWS.SoapRetXML)
+            If IsNothing(Retorno_WS) Then Return False
 
             Dim varCodigoInt As String = Retorno_WS.ToString
 
@@ -172,6 +173,7 @@ Public Class Conector
         If varWS.ExecutaWSe(10000) Then
 
             Retorno_WS = cXML.XmlDocument2XDocument(varWS.SoapRetXML)
+            If IsNothing(Retorno_WS) Then Return False
 
             Dim varCodigoInt As String = Retorno_WS.ToString
 
