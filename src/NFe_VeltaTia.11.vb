@@ -171,7 +171,7 @@ Partial Public Class NFe_VeltaTia
                              <%= <Consulta>
                                      <ModeloDocumento>NFSe</ModeloDocumento>
                                      <Versao>1.00</Versao>
-                                     <tpAmb>1</tpAmb>
+                                     <tpAmb><%= Me.NFeIDE.TipoAmbiente %></tpAmb>
                                      <CnpjEmissor><%= cFormat.Somente_Numero(Me.NFeEmitente.CNPJ, "") %></CnpjEmissor>
                                      <NumeroInicial><%= varNumeroRPS %></NumeroInicial>
                                      <NumeroFinal><%= varNumeroRPS %></NumeroFinal>
@@ -207,7 +207,7 @@ Partial Public Class NFe_VeltaTia
                          <EnvioEvento>
                              <ModeloDocumento>NFSe</ModeloDocumento>
                              <Versao>1.00</Versao>
-                             <tpAmb>1</tpAmb>
+                             <tpAmb><%= Me.NFeIDE.TipoAmbiente %></tpAmb>
 
                              <Evento>
                                  <CnpjEmissor><%= cFormat.Somente_Numero(Me.NFeEmitente.CNPJ, "") %></CnpjEmissor>

@@ -37,7 +37,7 @@ Partial Public Class NFe_VeltaTia
                 <Consulta>
                     <ModeloDocumento>NFe</ModeloDocumento>
                     <Versao>4.00</Versao>
-                    <tpAmb>1</tpAmb>
+                    <tpAmb><%= NFeIDE.TipoAmbiente %></tpAmb>
                     <CnpjEmissor><%= cFormat.Somente_Numero(NFeEmitente.CNPJ, "") %></CnpjEmissor>
                     <NumeroInicial><%= varNumeroNFe %></NumeroInicial>
                     <NumeroFinal><%= varNumeroNFe %></NumeroFinal>
