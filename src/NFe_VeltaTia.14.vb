@@ -298,14 +298,16 @@ Partial Public Class NFe_VeltaTia
     End Function
 
     ''' <summary>
-    ''' Gives three characters, a slash, then the next seven. For example, 1234567890 becomes
-    ''' 123/4567890. Input with five digits or fewer comes back unchanged.
+    ''' Gives three digits, a slash, then up to the next seven. For example, 1234567890 and the
+    ''' 123/4567890 that LeiaXML stores both become 123/4567890. Input with five digits or fewer
+    ''' comes back unchanged.
     ''' </summary>
     Private Function FormataInscEstadual(varInscEstadual As String) As String
         Dim varRetorno As String
         varRetorno = varInscEstadual
-        If cFormat.Somente_Numero(varInscEstadual, "").ToString.Length > 5 Then
-            varRetorno = varInscEstadual.Substring(0, 3) & "/" & varInscEstadual.Substring(3, 7)
+        Dim varNumeros As String = cFormat.Somente_Numero(varInscEstadual, "")
+        If varNumeros.Length > 5 Then
+            varRetorno = varNumeros.Substring(0, 3) & "/" & varNumeros.Substring(3, Math.Min(7, varNumeros.Length - 3))
         End If
         Return varRetorno
     End Function
@@ -323,8 +325,8 @@ Partial Public Class NFe_VeltaTia
     End Function
 
     ''' <summary>
-    ''' Draws the key as Code 128 without a text label and saves it beside the XML, with .xml
-    ''' replaced by .png. An empty key writes nothing and leaves PathImagemBarras as it was.
+    ''' Draws the key as Code 128 without a text label and saves it beside the XML, with its
+    ''' extension replaced by .png. An empty key writes nothing and leaves PathImagemBarras as it was.
     ''' </summary>
     Private Sub GereCodigoBarras_NFe(chaveNFE As String)
 
@@ -337,7 +339,7 @@ Partial Public Class NFe_VeltaTia
         varCodeBarra.ForeColor = Color.Black
         If chaveNFE <> "" Then
             Dim i As Image = varCodeBarra.Encode(BarcodeLib.TYPE.CODE128, chaveNFE)
-            PathImagemBarras = Me.Conector.Path_DocumentoXML.Replace(".xml", ".png")
+            PathImagemBarras = IO.Path.ChangeExtension(Me.Conector.Path_DocumentoXML, ".png")
             i.Save(PathImagemBarras)
             ' Disposing releases the bitmap once the file is written.
             i.Dispose()
