@@ -807,7 +807,9 @@ PULO5:
                 varPDF.PDFText._Alignment = XParagraphAlignment.Right
                 ' The decimal point is turned into a comma and the value converted to a number by
                 ' multiplication. It is then printed as a whole number.
-                varPDF.Imprime_Texto(Format(((NFeProdutos.Item(varJ).AliqIPI.Replace(".", ",")) * 1), "0"))
+                If IsNumeric(NFeProdutos.Item(varJ).AliqIPI.Replace(".", ",")) Then
+                    varPDF.Imprime_Texto(Format(((NFeProdutos.Item(varJ).AliqIPI.Replace(".", ",")) * 1), "0"))
+                End If
 
                 ' The next row moves down by the font height times the lines this product used.
                 varTop += (varXFont.Height * varNumLinhas)
