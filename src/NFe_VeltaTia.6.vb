@@ -291,7 +291,7 @@ Partial Public Class NFe_VeltaTia
                     If numeroPagina = 1 And contadorLinha <= numeroProdutosPaginaUm Then
                         varDesenhouRetangulo = True
                         esquadro.DrawRectangle(XPens.White, XBrushes.White, New XRect(posX - 4.95, posY - 1, 561.9, varHeigth))
-                    ElseIf numeroPagina > 1 And contadorLinha <= numeroProdutosPaginas Then
+                    ElseIf numeroPagina > 1 And (contadorLinha <= numeroProdutosPaginas Or posY = 184) Then
                         varDesenhouRetangulo = True
                         esquadro.DrawRectangle(XPens.White, XBrushes.White, New XRect(posX - 4.95, posY - 1, 561.9, varHeigth))
                     Else
@@ -428,8 +428,8 @@ Partial Public Class NFe_VeltaTia
         caneta.DrawString(produto.AliqIPI, times8, XBrushes.Black, New XRect(posXAux, posY, pagina.Width, pagina.Height))
 
 
-        ' Leaves posY 10 lower and posX at 51 when a complement is printed. The caller then adds
-        ' the whole row height on top of that.
+        ' Leaves posX at 51 when a complement is printed; posY is restored, so the caller adds
+        ' the whole row height.
         If produto.ComplementoProduto <> "" Then
             posY += 10
             posX = 51
@@ -438,6 +438,7 @@ Partial Public Class NFe_VeltaTia
             ' CalculeAlturaLinha_NFe.
             caneta.DrawString(produto.ComplementoProduto,
                               times7, XBrushes.Black, New XRect(posX, posY, 130, pagina.Height))
+            posY -= 10
         End If
     End Sub
     Private Function CalculeAlturaLinha_NFe(ByVal produto As NFeProduto, ByVal tipoFonte As XFont) As Short
@@ -492,7 +493,7 @@ Partial Public Class NFe_VeltaTia
         pagina = vPDFDocNFCe.AddPage
         ' 222 points is about 78 mm at 72 points per inch.
         pagina.Width = 222
-        pagina.Height = 400
+        pagina.Height = 420
         esquadro = XGraphics.FromPdfPage(pagina)
         caneta = New XTextFormatter(esquadro)
 
