@@ -855,9 +855,9 @@ PULO5:
         If Me.Conector.Path_DocumentoPDF = "" Then
             'Verifica se o caminho para salvar o arquivo XML fiscal foi passado corretamente
             If Me.Conector.Path_DocumentoXML <> "" Then
-                ' Only ".xml" or ".XML" is replaced, and every occurrence in the path is replaced,
+                ' ".xml" is replaced in any casing, and every occurrence in the path is replaced,
                 ' not just the extension.
-                Me.Conector.Path_DocumentoPDF = Me.Conector.Path_DocumentoXML.Replace(".xml", ".pdf").Replace(".XML", ".pdf")
+                Me.Conector.Path_DocumentoPDF = System.Text.RegularExpressions.Regex.Replace(Me.Conector.Path_DocumentoXML, "\.xml", ".pdf", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             Else
                 'Define um caminho padrao para salvamento do arquivo fiscal
                 Me.Conector.Path_DocumentoPDF = Me.Conector.Path_Conector + "\Conector\Arquivos\" + cFormat.Somente_Numero(Me.NFeEmitente.CNPJ, "")

@@ -116,7 +116,7 @@ Partial Public Class NFe_VeltaTia
             If Conector.Path_DocumentoXML <> "" Then
                 ' The derived path is stored on Conector. Later calls on the same Conector
                 ' therefore skip this block and overwrite the same file.
-                Conector.Path_DocumentoPDF = Conector.Path_DocumentoXML.Replace(".xml", ".pdf").Replace(".XML", ".pdf")
+                Conector.Path_DocumentoPDF = System.Text.RegularExpressions.Regex.Replace(Conector.Path_DocumentoXML, "\.xml", ".pdf", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             Else
                 ' Somente_Numero strips the CNPJ to digits so the formatted number can serve as a
                 ' folder name.
@@ -152,7 +152,7 @@ Partial Public Class NFe_VeltaTia
         If Conector.Path_DocumentoPDF = "" Then
 
             If Conector.Path_DocumentoXML <> "" Then
-                Conector.Path_DocumentoPDF = Conector.Path_DocumentoXML.Replace(".xml", ".pdf").Replace(".XML", ".pdf")
+                Conector.Path_DocumentoPDF = System.Text.RegularExpressions.Regex.Replace(Conector.Path_DocumentoXML, "\.xml", ".pdf", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             Else
                 Conector.Path_DocumentoPDF = Conector.Path_Conector + "\Conector\Arquivos\" + cFormat.Somente_Numero(NFeEmitente.CNPJ, "")
                 Conector.Path_DocumentoPDF += "\" + Format(DateTime.Now, "yyyy-MM") + "\XML\NFe\NFe-" + NFeIDE.NumeroNFe + "-" + NFeIDE.SerieNFe + ".pdf"

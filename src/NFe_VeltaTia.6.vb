@@ -459,11 +459,11 @@ Partial Public Class NFe_VeltaTia
     Public Sub GeraNFCeTeste(Optional varModeloCab As TipoCabechalhoNFCe = TipoCabechalhoNFCe.LogoEsquerdo,
                                       Optional varContigencia As Boolean = False)
 
-        ' Derives the PDF path from the XML path when none is set. Replace changes ".xml" or
-        ' ".XML" anywhere in the path, not only the extension.
+        ' Derives the PDF path from the XML path when none is set. Replace changes ".xml" in
+        ' any casing anywhere in the path, not only the extension.
         If Conector.Path_DocumentoPDF = "" Then
             If Conector.Path_DocumentoXML <> "" Then
-                Conector.Path_DocumentoPDF = Conector.Path_DocumentoXML.Replace(".xml", ".pdf").Replace(".XML", ".pdf")
+                Conector.Path_DocumentoPDF = System.Text.RegularExpressions.Regex.Replace(Conector.Path_DocumentoXML, "\.xml", ".pdf", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             Else
                 Conector.Path_DocumentoPDF = Conector.Path_Conector + "\Conector\Arquivos\PDF\NFC-e-Teste.pdf"
             End If

@@ -20,9 +20,9 @@ Partial Public Class NFe_VeltaTia
         ' A path already set by the caller is kept as given.
         If Me.Conector.Path_DocumentoPDF = "" Then
             If Me.Conector.Path_DocumentoXML <> "" Then
-                ' The PDF takes the XML's name. This is a plain text replace of every ".xml" or
-                ' ".XML" in the path, and other casings are left unchanged.
-                Me.Conector.Path_DocumentoPDF = Me.Conector.Path_DocumentoXML.Replace(".xml", ".pdf").Replace(".XML", ".pdf")
+                ' The PDF takes the XML's name. This is a text replace of every ".xml" in the
+                ' path, in any casing.
+                Me.Conector.Path_DocumentoPDF = System.Text.RegularExpressions.Regex.Replace(Me.Conector.Path_DocumentoXML, "\.xml", ".pdf", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             Else
                 ' This is the fallback when there is no XML path. The folder is Arquivos\<CNPJ
                 ' digits>\<current yyyy-MM>\XML\NFCe, and the file is NFCe-<number>-<series>.pdf.

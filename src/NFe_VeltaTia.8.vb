@@ -332,10 +332,10 @@ Partial Class NFe_VeltaTia
         If varModoDesign Then esquadro.DrawRectangle(varPen, rect)
 
         ' When no PDF path is set, one is derived and written back to the Conector, so later users
-        ' of Conector see this path. Only ".xml" and ".XML" extensions are swapped.
+        ' of Conector see this path. The ".xml" extension is swapped in any casing.
         If Me.Conector.Path_DocumentoPDF = "" Then
             If Me.Conector.Path_DocumentoXML <> "" Then
-                Me.Conector.Path_DocumentoPDF = Me.Conector.Path_DocumentoXML.Replace(".xml", ".pdf").Replace(".XML", ".pdf")
+                Me.Conector.Path_DocumentoPDF = System.Text.RegularExpressions.Regex.Replace(Me.Conector.Path_DocumentoXML, "\.xml", ".pdf", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             Else
                 Me.Conector.Path_DocumentoPDF = Me.Conector.Path_Conector + "\Conector\Arquivos\" + cFormat.Somente_Numero(Me.NFeEmitente.CNPJ, "")
                 Me.Conector.Path_DocumentoPDF += "\" + Format(DateTime.Now, "yyyy-MM") + "\XML\NFCe\NFCe-" + Me.NFeIDE.NumeroNFe + "-" + Me.NFeIDE.SerieNFe + ".pdf"
