@@ -170,7 +170,7 @@ Partial Public Class NFe_VeltaTia
             ' row for the same type, number and series.
             varRowDFe = vADOComDFe.FindRow("dfec", "Id = 'New'")
         Else
-            varRowDFe = vADOComDFe.FindRow("dfec", "TipoDFe = '" & varTipo_DF & "' and NumeroDFe = '" & Replace(Me.NFeIDE.NumeroNFe, "'", "''") & "' and SerieDFe = '" & Replace(Me.NFeIDE.SerieNFe, "'", "''") & "' ")
+            varRowDFe = vADOComDFe.FindRow("dfec", "TipoDFe = '" & varTipo_DF & "' and NumeroDFe = '" & Format(CDbl(Me.NFeIDE.NumeroNFe) * 1, "000000") & "' and SerieDFe = '" & Format(CDbl(Me.NFeIDE.SerieNFe) * 1, "000") & "' ")
         End If
         ' Number and series are normalised to 6 and 3 digits here, before the key is built and
         ' stored, so the row and the key agree.
@@ -207,6 +207,7 @@ Partial Public Class NFe_VeltaTia
 
         ' A missing CodigoNF gets a random 8-digit code. A row that already has a code keeps its
         ' stored value.
+        If varRowDFe("CodigoNF").ToString <> "" Then Me.NFeIDE.CodigoNF = varRowDFe("CodigoNF").ToString
         If Me.NFeIDE.CodigoNF = "" Then Me.NFeIDE.CodigoNF = Format(cFuncoes.Randomize(1, 99999999), "00000000")
         If varRowDFe("CodigoNF").ToString = "" Then varRowDFe("CodigoNF") = Me.NFeIDE.CodigoNF
 
@@ -296,9 +297,10 @@ Partial Public Class NFe_VeltaTia
         Dim varTipoDF As String
 
         If cFormat.Somente_Numero(varChave, "").Length <> 44 Then Return Nothing
+        varChave = cFormat.Somente_Numero(varChave, "")
         varNFe = New NFe_VeltaTia()
 
-        ' The offsets assume varChave is the bare 44 digits, since the length check above counts
+        ' The offsets work on the bare 44 digits kept above, since the length check counts
         ' digits only. The character at offset 34 and the check digit at 43 are not read.
         varCNPJ = varChave.ToString.Substring(6, 14)
         varAA = varChave.ToString.Substring(2, 4)
