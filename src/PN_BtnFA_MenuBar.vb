@@ -21,6 +21,7 @@ Partial Public Class PN_BtnFA
     ''' freshly declared Color.
     ''' </summary>
     Private vBackColorOrigem As Color
+    Private vBackColorEnabled As Color
     Private vChkColorChecked As Color
     Private vChkColorOrigem As Color
     Private vChkColorHover As Color
@@ -107,7 +108,13 @@ Partial Public Class PN_BtnFA
         varGP.DrawRectangle(varPen, varRectangleInferior)
 
         ' With a radius of 0, only the square border is drawn.
-        If varRadius = 0 Then Exit Sub
+        If varRadius = 0 Then
+            varBrush.Dispose()
+            varPen.Dispose()
+            varPen2.Dispose()
+            varPen3.Dispose()
+            Exit Sub
+        End If
         ''Desenho dos cantinhos arredondados
         ''Canto superior esquerdo
         Dim varRectCurve As New Rectangle(0, 0, CInt(varRadius), CInt(varRadius))
@@ -122,7 +129,7 @@ Partial Public Class PN_BtnFA
 
         varPath.AddRectangle(varRect)
         varRegion.Exclude(varPath)
-        varPath = New GraphicsPath
+        varPath.Reset()
         varRect = New Rectangle(varRectCurve.X,
                                 CInt(varRectCurve.Y + (varRadius / 2)),
                                 CInt(varRadius),
@@ -133,7 +140,7 @@ Partial Public Class PN_BtnFA
         ' sliver outside the ellipse is then filled.
         varRectCurve.X += CInt(varSBorder / 2)
         varRectCurve.Y += CInt(varSBorder / 2)
-        varPath = New GraphicsPath
+        varPath.Reset()
         varPath.AddEllipse(varRectCurve)
         varRegion.Exclude(varPath)
         varGP.FillRegion(varBrush, varRegion)
@@ -144,22 +151,23 @@ Partial Public Class PN_BtnFA
         ' Top-right corner: its right edge comes from Width - 1. The region is one pixel wider so
         ' the last column is covered, and it keeps the top-right quarter.
         varRectCurve = New Rectangle(varRectangleSuperior.Width - CInt(varRadius), 0, CInt(varRadius), CInt(varRadius))
+        varRegion.Dispose()
         varRegion = New Region(New Rectangle(varRectCurve.X, varRectCurve.Y, varRectCurve.Width + 1, varRectCurve.Height))
-        varPath = New GraphicsPath
+        varPath.Reset()
         varRect = New Rectangle(varRectCurve.X,
                                 varRectCurve.Y + CInt(varRadius / 2),
                                 CInt(varRadius) + 1,
                                 CInt(varRadius / 2))
         varPath.AddRectangle(varRect)
         varRegion.Exclude(varPath)
-        varPath = New GraphicsPath
+        varPath.Reset()
         varRect = New Rectangle(varRectCurve.X,
                                 varRectCurve.Y,
                                 CInt(varRadius / 2),
                                 CInt(varRadius))
         varPath.AddRectangle(varRect)
         varRegion.Exclude(varPath)
-        varPath = New GraphicsPath
+        varPath.Reset()
         varPath.AddEllipse(varRectCurve)
         varRegion.Exclude(varPath)
         varGP.FillRegion(varBrush, varRegion)
@@ -171,26 +179,27 @@ Partial Public Class PN_BtnFA
                                      varRectangleSuperior.X + varRectangleSuperior.Height - CInt(varRadius),
                                      CInt(varRadius),
                                      CInt(varRadius))
+        varRegion.Dispose()
         varRegion = New Region(
             New Rectangle(varRectCurve.X + 1,
                           varRectCurve.Y + 1,
                           varRectCurve.Width,
                           varRectCurve.Height))
-        varPath = New GraphicsPath
+        varPath.Reset()
         varRect = New Rectangle(varRectCurve.X,
                                 varRectCurve.Y,
                                 CInt(varRadius) + 1,
                                 CInt(varRadius / 2))
         varPath.AddRectangle(varRect)
         varRegion.Exclude(varPath)
-        varPath = New GraphicsPath
+        varPath.Reset()
         varRect = New Rectangle(varRectCurve.X,
                                 varRectCurve.Y,
                                 CInt(varRadius / 2),
                                 CInt(varRadius) + 1)
         varPath.AddRectangle(varRect)
         varRegion.Exclude(varPath)
-        varPath = New GraphicsPath
+        varPath.Reset()
         varPath.AddEllipse(varRectCurve)
         varRegion.Exclude(varPath)
         varGP.FillRegion(varBrush, varRegion)
@@ -201,30 +210,37 @@ Partial Public Class PN_BtnFA
                                      varRectangleSuperior.Y + varRectangleSuperior.Height - CInt(varRadius),
                                      CInt(varRadius),
                                      CInt(varRadius))
+        varRegion.Dispose()
         varRegion = New Region(
             New Rectangle(varRectCurve.X,
                           varRectCurve.Y + 1,
                           varRectCurve.Width,
                           varRectCurve.Height))
-        varPath = New GraphicsPath
+        varPath.Reset()
         varRect = New Rectangle(varRectCurve.X,
                                 varRectCurve.Y,
                                 CInt(varRadius),
                                 CInt(varRadius / 2))
         varPath.AddRectangle(varRect)
         varRegion.Exclude(varPath)
-        varPath = New GraphicsPath
+        varPath.Reset()
         varRect = New Rectangle(varRectCurve.X + CInt(varRadius / 2),
                                 varRectCurve.Y,
                                 CInt(varRadius / 2),
                                 CInt(varRadius) + 1)
         varPath.AddRectangle(varRect)
         varRegion.Exclude(varPath)
-        varPath = New GraphicsPath
+        varPath.Reset()
         varPath.AddEllipse(varRectCurve)
         varRegion.Exclude(varPath)
         varGP.FillRegion(varBrush, varRegion)
         varGP.DrawArc(varPen2, varRectCurve, 90, 90)
+        varRegion.Dispose()
+        varPath.Dispose()
+        varBrush.Dispose()
+        varPen.Dispose()
+        varPen2.Dispose()
+        varPen3.Dispose()
 
     End Sub
 
@@ -404,18 +420,17 @@ Partial Public Class PN_BtnFA
     End Sub
 
     ''' <summary>
-    ''' Disabling saves BackColor only while no colour has been saved yet, then shows Silver unless
-    ''' the button is transparent. vBackColorOrigem is shared with PN_Checked, so enabling may
-    ''' restore the colour saved when the button was last checked.
+    ''' Disabling saves BackColor, then shows Silver unless the button is transparent. Enabling
+    ''' restores the colour saved at the last disable.
     ''' </summary>
     Private Sub PN_BtnFA_EnabledChanged(sender As Object, e As EventArgs) _
     Handles Me.EnabledChanged
         Dim vColor As Color
         If Me.Enabled = True Then
-            If vBackColorOrigem <> vColor Then _
-            Me.BackColor = vBackColorOrigem
+            If vBackColorEnabled <> vColor Then _
+            Me.BackColor = vBackColorEnabled
         Else
-            If vBackColorOrigem = vColor Then vBackColorOrigem = Me.BackColor
+            vBackColorEnabled = Me.BackColor
             If Me.BackColor <> Color.Transparent Then Me.BackColor = Color.Silver
         End If
 
@@ -480,10 +495,11 @@ Partial Public Class PN_BtnFA
             Return vChecked
         End Get
         Set(ByVal value As Boolean)
+            Dim vWasChecked As Boolean = vChecked
             vChecked = value
             Dim vColor As Color
             If value = True Then
-                If vChkColorChecked <> vColor Then
+                If vChkColorChecked <> vColor AndAlso Not vWasChecked Then
                     vBackColorOrigem = Me.BackColor
                     Me.BackColor = vChkColorChecked
                     vChkColorOrigem = Me.FlatAppearance.MouseOverBackColor
@@ -491,15 +507,15 @@ Partial Public Class PN_BtnFA
                         Me.FlatAppearance.MouseOverBackColor = vChkColorHover
                     End If
                 End If
-                ' Siblings are told apart by Name, so a button sharing this button's Name is never
-                ' unchecked. Setting a sibling to False takes the Else branch, so the loop does
+                ' Siblings are told apart by reference, so only this button is skipped. Setting a
+                ' sibling to False takes the Else branch, so the loop does
                 ' not recurse further.
                 Dim vControl As Control = Me.Parent
                 If Not IsNothing(vControl) Then
                     For varCont As Integer = 0 To vControl.Controls.Count - 1
                         If TypeOf vControl.Controls(varCont) Is PN_BtnFA Then
                             Dim vBtn As PN_BtnFA = CType(vControl.Controls(varCont), PN_BtnFA)
-                            If vBtn.Name <> Me.Name Then vBtn.PN_Checked = False
+                            If vBtn IsNot Me Then vBtn.PN_Checked = False
                         End If
                     Next
                 End If
