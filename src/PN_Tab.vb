@@ -15,15 +15,15 @@ Partial Public Class PN_Tab
     Protected Overrides Sub WndProc(ByRef m As Message)
 
         ' TCM_ADJUSTRECT asks for the page display area. Before the base handler runs, the
-        ' rectangle is rewritten from the control's bounds widened by Margin plus 1 left, 1 right,
+        ' rectangle is rewritten from the control's client rectangle widened by Margin plus 1 left, 1 right,
         ' 5 top and 2 bottom, which covers the tab border.
         If m.Msg = TCM_ADJUSTRECT Then
             Dim rc As RECT = CType(m.GetLParam(GetType(RECT)), RECT)
 
-            rc.Left = Me.Left - Me.Margin.Left - 1
-            rc.Right = Me.Right + Me.Margin.Right + 1
-            rc.Top = Me.Top - Me.Margin.Top - 5
-            rc.Bottom = Me.Bottom + Me.Margin.Bottom + 2
+            rc.Left = Me.ClientRectangle.Left - Me.Margin.Left - 1
+            rc.Right = Me.ClientRectangle.Right + Me.Margin.Right + 1
+            rc.Top = Me.ClientRectangle.Top - Me.Margin.Top - 5
+            rc.Bottom = Me.ClientRectangle.Bottom + Me.Margin.Bottom + 2
 
             System.Runtime.InteropServices.Marshal.StructureToPtr(rc, m.LParam, True)
         End If
