@@ -192,9 +192,6 @@ Partial Public Class Veltatia_PDF
         If Convert.ToDouble(_PosLeft) > _varHeight Then
             page = varDocument.AddPage
             page.Height = _varHeight + 102
-            gfx.Dispose()
-            gfx = XGraphics.FromPdfPage(page)
-            tf = New XTextFormatter(gfx)
             _PosLeft = 0
             page.Height = _varHeight + 102
 
@@ -203,6 +200,9 @@ Partial Public Class Veltatia_PDF
                 page.Height = _varHeight + 30
                 page.Width = 220
             End If
+            gfx.Dispose()
+            gfx = XGraphics.FromPdfPage(page)
+            tf = New XTextFormatter(gfx)
 
         End If
     End Sub
@@ -447,7 +447,7 @@ Partial Public Class Veltatia_PDF
             If PDFImg._Height = 0 Then PDFImg._Height = varImagem.PixelHeight
             If PDFImg._Width = 0 Then PDFImg._Width = varImagem.PixelWidth
             Dim pagina As XRect = New XRect(PDFImg._Left, PDFImg._Top, PDFImg._Width, PDFImg._Height)
-            If Not IsNothing(varRect) Then pagina = New XRect(varRect.Y, varRect.X, varRect.Width, varRect.Height)
+            If Not varRect.IsEmpty Then pagina = New XRect(varRect.X, varRect.Y, varRect.Width, varRect.Height)
 
             gfx.DrawImage(varImagem, pagina)
 
@@ -536,9 +536,6 @@ Partial Public Class Veltatia_PDF
             If Convert.ToDouble(_PosLeft) > _varHeight Then
                 page = varDocument.AddPage
                 page.Height = _varHeight + 102
-                gfx.Dispose()
-                gfx = XGraphics.FromPdfPage(page)
-                tf = New XTextFormatter(gfx)
 
                 _PosLeft = labelBase._Top
 
@@ -550,6 +547,9 @@ Partial Public Class Veltatia_PDF
                     _PosLeft = 0
                     labelBase._Top = 0
                 End If
+                gfx.Dispose()
+                gfx = XGraphics.FromPdfPage(page)
+                tf = New XTextFormatter(gfx)
             End If
 
             For varPColumn As Int32 = 0 To varDataTable.Columns.Count - 1
@@ -559,18 +559,26 @@ Partial Public Class Veltatia_PDF
                 varLabel._Left = _PosTop.ToString
                 varLabel._Top = _PosLeft.ToString
                 varLabel._Width = varColumn._Width - varColumn._Margemright
-                varLabel._Alignment = varColumn._Alignment
+                varLabel._Alignment = Converte_Alinhamento(varColumn._Alignment)
                 varLabel.Text = varDataTable.Rows(varPRow).Item(varPColumn).ToString
 
+                Dim varCursorTop As Int32 = _PosTop
+                Dim varCursorLeft As Int32 = _PosLeft
 
                 ' Confere Cabeçalhos
                 If varImprimeCabecalho Then
                     Imprime_CabecalhoGrid(GRDColunas, varLabel)
+                    _PosTop = varCursorTop
+                    _PosLeft = varCursorLeft
                     _PosLeft += espacamentoRows
+                    varCursorLeft = _PosLeft
                     varLabel._Top = _PosLeft
                     varImprimeCabecalho = False
                 End If
+                PDFText = varLabel
                 Imprime_Texto()
+                _PosTop = varCursorTop
+                _PosLeft = varCursorLeft
                 _PosTop += varColumn._Width
 
                 ' A column marked _QuebraLinha sends the following columns to a new line within
@@ -597,7 +605,7 @@ Partial Public Class Veltatia_PDF
         For Each varColuna As PN_Grd_Coluna In GRDColunas
 
             varLabel._Left += varPColuna
-            varLabel._Alignment = varColuna._Alignment
+            varLabel._Alignment = Converte_Alinhamento(varColuna._Alignment)
 
             varLabel._Width = varColuna._Width
             varLabel._FontName = varColuna._FontName
@@ -607,11 +615,16 @@ Partial Public Class Veltatia_PDF
 
             varLabel.Text = varColuna._Titulo
 
+            PDFText = varLabel
             Imprime_Texto()
             varPColuna = varColuna._Width
 
         Next
     End Sub
+    Private Function Converte_Alinhamento(ByVal varAlinhamento As String) As XParagraphAlignment
+        If String.IsNullOrEmpty(varAlinhamento) Then Return Nothing
+        Return CType([Enum].Parse(GetType(XParagraphAlignment), varAlinhamento, True), XParagraphAlignment)
+    End Function
     Private Sub PDF_Desenvolvimento(ByVal dataTable02 As DataTable, ByVal GRDColunas As List(Of PN_Grd_Coluna))
         Dim dtDataTable01 As New DataTable
         dtDataTable01.Columns.Add("Nome", GetType(String))
