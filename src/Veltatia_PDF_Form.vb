@@ -220,13 +220,13 @@ Public Class Veltatia_PDF_Form
                 Dim PagCabecalho As PdfPage = document.Pages(PagAtual)
                 gfx = XGraphics.FromPdfPage(PagCabecalho)
                 tf = New XTextFormatter(gfx)
-                Imprime_CabecalhoRodape(varForm, Webdoc)
             ' On roll paper only the first page receives the header block, and the loop stops
             ' there.
             If _TipoPapel = "bobina" Then
                 Imprime_CabecalhoRodape(varForm, Webdoc)
                 Exit For
             End If
+                Imprime_CabecalhoRodape(varForm, Webdoc)
             Next
 
             gfx.Save()
@@ -409,15 +409,14 @@ Public Class Veltatia_PDF_Form
             'cria uma nova página 
             page = document.AddPage()
             page.Height = _varHeight + 102
-            gfx.Dispose()
-            gfx = XGraphics.FromPdfPage(page)
-            tf = New XTextFormatter(gfx)
-            _PosicaoY = 0
-            page.Height = _varHeight + 102
             If _TipoPapel = "bobina" Then
                 page.Height = _varHeight + 30
                 page.Width = 220
             End If
+            gfx.Dispose()
+            gfx = XGraphics.FromPdfPage(page)
+            tf = New XTextFormatter(gfx)
+            _PosicaoY = 0
         End If
     End Sub
     ''' <summary>
@@ -751,6 +750,10 @@ Public Class Veltatia_PDF_Form
                 'cria uma nova página
                 page = document.AddPage()
                 page.Height = _varHeight + 102
+                If _TipoPapel = "bobina" Then
+                    page.Height = _varHeight + (espacamentoRows * 2)
+                    page.Width = 220
+                End If
                 gfx.Dispose()
                 gfx = XGraphics.FromPdfPage(page)
                 tf = New XTextFormatter(gfx)
@@ -761,8 +764,6 @@ Public Class Veltatia_PDF_Form
                 If Not _TipoPapel = "bobina" Then
                     imprimeCabecalho = True
                 Else
-                    page.Height = _varHeight + (espacamentoRows * 2)
-                    page.Width = 220
                     _PosicaoY = 0
                     ' labelBase is a copy passed ByVal, so this reset lasts only for the rest of
                     ' this call.
