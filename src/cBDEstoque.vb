@@ -124,8 +124,8 @@ Public Class cBDEstoque
             nCustoMedio = 0
 
             'busca o ultimo inventario
-            vtSQL = "Select * from produtos_inventario Where CodigoLoja = '" & SqlTexto(vgEmpresaDados.CodigoLoja) & "' and CodigoProduto = '" & SqlTexto(Tabela.Rows(i).Item("CodigoProduto")) & "' Order by DataInventario Desc, Id Desc Limit 1;"
-            Dim temp As DataTable = vcADOCom.FillTable(vtSQL)
+            vtSQL = "Select * from produtos_inventario Where CodigoLoja = '" & SqlTexto(vgEmpresaDados.CodigoLoja) & "' and CodigoProduto = '" & SqlTexto(Tabela.Rows(i).Item("CodigoProduto")) & "' and DataInventario < @p0 Order by DataInventario Desc, Id Desc Limit 1;"
+            Dim temp As DataTable = vcADOCom.FillTable(vtSQL, varDataInventario.Date)
             If temp.Rows.Count > 0 Then
                 sDataInventario = Format(CDate(temp.Rows(0).Item("DataInventario").ToString), "yyyy-MM-dd")
 

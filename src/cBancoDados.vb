@@ -52,11 +52,21 @@ Public Class cBancoDados
         End Try
     End Function
 
-    Public Function FillTable(varSQL As String) As DataTable
+    ''' <summary>
+    ''' O comando com os varValores, na ordem, como @p0, @p1...
+    ''' </summary>
+    Private Function Comando(varSQL As String, varValores() As Object) As MySqlCommand
+        Comando = New MySqlCommand(varSQL, vConexao, vTransacao)
+        For i As Integer = 0 To varValores.Length - 1
+            Comando.Parameters.AddWithValue("@p" & i, varValores(i))
+        Next
+    End Function
+
+    Public Function FillTable(varSQL As String, ParamArray varValores() As Object) As DataTable
         Try
             OpenBD("")
             Dim varTable As New DataTable
-            Using varAdapter As New MySqlDataAdapter(New MySqlCommand(varSQL, vConexao, vTransacao))
+            Using varAdapter As New MySqlDataAdapter(Comando(varSQL, varValores))
                 varAdapter.Fill(varTable)
             End Using
             Return varTable
@@ -69,19 +79,19 @@ Public Class cBancoDados
     ''' A primeira linha da condicao, ou uma linha nova em branco da tabela (vIDNew) quando nada
     ''' atende; "+" ou uma condicao sem resultado como "Id = 'New'" pedem a linha nova.
     ''' </summary>
-    Public Function FindRow(varTabela As String, varWhere As String) As DataRow
+    Public Function FindRow(varTabela As String, varWhere As String, ParamArray varValores() As Object) As DataRow
         varWhere = varWhere.Trim().TrimEnd(";"c)
         If varWhere = "+" Then varWhere = "1 = 0"
-        Return FindRow("Select * from " & varTabela & " Where " & varWhere & " Limit 1")
+        Return FindRow("Select * from " & varTabela & " Where " & varWhere & " Limit 1", varValores)
     End Function
 
-    Public Function FindRow(varSQL As String) As DataRow
+    Public Function FindRow(varSQL As String, ParamArray varValores() As Object) As DataRow
         vRow = Nothing
         vRowID = 0
         Try
             OpenBD("")
             vTabela = New DataTable
-            vAdapter = New MySqlDataAdapter(New MySqlCommand(varSQL, vConexao, vTransacao))
+            vAdapter = New MySqlDataAdapter(Comando(varSQL, varValores))
             vAdapter.MissingSchemaAction = MissingSchemaAction.AddWithKey
             Dim varBuilder As New MySqlCommandBuilder(vAdapter)
             varBuilder.ConflictOption = ConflictOption.OverwriteChanges
