@@ -110,16 +110,16 @@ Public Class cContasRP
 
             Dim varTableCompara = vlADOCom.FillTable(varSQL)
             Dim vConta As New cContasRP.Conta
-            vConta.CodigoParticipante = varR("CodigoParticipante")
+            If Not IsDBNull(varR("CodigoParticipante")) Then vConta.CodigoParticipante = varR("CodigoParticipante")
             vConta.CodigoCaixa = "001"
             vConta.ContaOrigem = varContaOrigem
             vConta.TipoRP = varR("TipoRP")
             vConta.TipoCobranca = varR("TipoCobranca").ToString
-            vConta.CPlanoContas = varR("CPlanoContas")
+            If Not IsDBNull(varR("CPlanoContas")) Then vConta.CPlanoContas = varR("CPlanoContas")
             vConta.ValorParcela = varR("ValorParcela")
             vConta.Parcela = "1"
             vConta.Situacao = "00"
-            vConta.Observacao = varR("Observacao")
+            If Not IsDBNull(varR("Observacao")) Then vConta.Observacao = varR("Observacao")
             ' Days 29 to 31 may not exist in the target month, so the day steps back until it
             ' forms a valid date. A template day of 31 gives 30 in a 30-day month and 28 in a
             ' 28-day February.
