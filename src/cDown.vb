@@ -7,6 +7,7 @@ Public Class cDown
     Private WithEvents httpClient As WebClient
     Private varDownCompleto As Boolean = False
     Private varBaixando As Boolean = False
+    Private varDownFalhou As Boolean = False
     Private varArquivo As String
     Private lblStatus As Label = Nothing
 
@@ -29,8 +30,9 @@ Public Class cDown
         Loop
 
         httpClient = New WebClient()
-        AddHandler httpClient.DownloadFileCompleted, AddressOf Downloaded
+        AddHandler httpClient.DownloadFileCompleted, AddressOf DownloadedResult
         varDownCompleto = False
+        varDownFalhou = False
         Call cFile.MKDirSub(cFormat.Left(varArquivoDestino, varArquivoDestino.Length - varArquivo.Length))
         httpClient.DownloadFileAsync(New Uri(varArquivoDown), varArquivoDestino)
 
@@ -72,10 +74,10 @@ Public Class cDown
             Next
         Else
             Dim varfileInfo As New FileInfo(varArquivoDestino)
-            ' A download that failed leaves no file, and a file of zero bytes counts as failed too.
+            ' A failed download leaves no file or a partial one, which is deleted like a file of zero bytes.
             If Not varfileInfo.Exists Then
                 varDownCompleto = False
-            ElseIf varfileInfo.Length = 0 Then
+            ElseIf varfileInfo.Length = 0 OrElse varDownFalhou Then
                 varDownCompleto = False
                 varArquivo = ""
                 For varI As Integer = 1 To 5 ' tenta 5 vezes ... se não conseguir ... acabou
@@ -113,24 +115,27 @@ Public Class cDown
 
     End Function
     ''' <summary>
-    ''' Besides updating the status, this keeps the wait loop in Web_Down alive. Reaching 100% also
-    ''' counts as completion.
+    ''' Besides updating the status, this keeps the wait loop in Web_Down alive.
     ''' </summary>
     Private Sub dpc(sender As Object, e As DownloadProgressChangedEventArgs) Handles httpClient.DownloadProgressChanged
         If Not IsNothing(lblStatus) Then lblStatus.Text = "Baixando arquivo " & varArquivo & " ... " & e.ProgressPercentage & "%"
         varBaixando = True
         varStatusDown = "Baixando arquivo " & varArquivo & " ... " & e.ProgressPercentage & "%"
-        If e.ProgressPercentage = 100 Then varDownCompleto = True
         Application.DoEvents()
     End Sub
 
     ''' <summary>
-    ''' DownloadFileCompleted is raised on success, error or cancellation alike, so this flag alone
-    ''' does not prove the file arrived.
+    ''' DownloadedResult calls this when the download ends, after setting varDownFalhou when it
+    ''' ended in an error or was cancelled.
     ''' </summary>
     Private Sub Downloaded()
         varDownCompleto = True
         Application.DoEvents()
+    End Sub
+
+    Private Sub DownloadedResult(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        varDownFalhou = e.Error IsNot Nothing OrElse e.Cancelled
+        Downloaded()
     End Sub
     Sub FTP_Upload()
         UploadFile("c:\DSC05192.JPG", "ftp://203.0.113.10/DSC05192.JPG", "ftpuser01", "<FTP_PASSWORD>")
@@ -178,10 +183,11 @@ System.Net.FtpWebRequest)
 
         ' Declare FileStream to open and read the file from 
         Dim FileStream As System.IO.FileStream = _FileInfo.OpenRead()
+        Dim AppendStream As System.IO.Stream = Nothing
 
         Try
             ' Declare the AppendStream that will write to the FTP server 
-            Dim AppendStream As System.IO.Stream = _FtpWebRequest.GetRequestStream()
+            AppendStream = _FtpWebRequest.GetRequestStream()
 
             ' Loop through while Readbytes is not zero 
             ' When the number of bytes read is equal to zero that is the end of the file 
@@ -204,6 +210,9 @@ System.Net.FtpWebRequest)
             ' Error Occured 
             ' Message displayed to the user 
             MessageBox.Show(ex.Message, "Upload Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If AppendStream IsNot Nothing Then AppendStream.Dispose()
+            FileStream.Dispose()
         End Try
 
     End Sub
