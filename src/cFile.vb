@@ -84,9 +84,9 @@ Public Class cFile
             If varPath.Replace("\", "") = "" Then Continue Do
 
             Try
-                ' Once the built path contains a dot, no folder is created for it, yet the
-                ' function still returns True.
-                If InStr(varPath, ".") = 0 Then MkDir(varPath)
+                ' A segment with a dot is taken for the file name and gets no folder. A folder
+                ' whose name has a dot is made by MkDir of the next segment, with its parents.
+                If InStr(Mid(varPath, InStrRev(varPath, "\", Len(varPath) - 1) + 1), ".") = 0 Then MkDir(varPath)
             Catch ex As Exception
 
                 Return False
