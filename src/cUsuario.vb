@@ -81,6 +81,7 @@ Public Class cUsuario
 
     Public Shared Function Procura_UsuarioKey(varKey As String, ByRef vlADOCom As cBancoDados) As cUsuario
 
+        If varKey = "" Then Return Nothing
         Dim wUsuario As DataRow = vlADOCom.FindRow("usuarios", "keystring = '" & SqlTexto(varKey) & "'")
 
         If Not vlADOCom.vIDNew Then
@@ -121,7 +122,7 @@ Public Class cUsuario
         If varUsuario.ADM = CBool("1") Then Return True
         If varNomeTela = "" Then Return False
 
-        Dim wRow As DataRow = vlADOCom.FindRow("usuarios_acessos", "EmpresaDestino = '" & SqlTexto(varEmpresaDestino) & "' and UsuarioId = '" & SqlTexto(varUsuario.Id) & "' and Funcao = '" & SqlTexto(varCodigoFuncao) & "'")
+        Dim wRow As DataRow = vlADOCom.FindRow("usuarios_acessos", "EmpresaDestino = @p0 and UsuarioId = '" & SqlTexto(varUsuario.Id) & "' and Funcao = '" & SqlTexto(varCodigoFuncao) & "'", varEmpresaDestino)
 
         If Not vlADOCom.vIDNew And Not IsNothing(wRow) Then
             permissao = CBool(wRow.Item("TipoAcesso").ToString)
@@ -147,7 +148,7 @@ Public Class cUsuario
                 If wRowFuncao.Item("ValorPadrao").ToString <> "" Then wAcessoPadrao = wRowFuncao.Item("ValorPadrao").ToString
             End If
 
-            wRow = vlADOCom.FindRow("usuarios_acessos", "UsuarioId = '" & SqlTexto(varUsuario.Id) & "' and Funcao = '" & SqlTexto(varCodigoFuncao) & "'")
+            wRow = vlADOCom.FindRow("usuarios_acessos", "EmpresaDestino = '" & SqlTexto(varEmpresaDestino) & "' and UsuarioId = '" & SqlTexto(varUsuario.Id) & "' and Funcao = '" & SqlTexto(varCodigoFuncao) & "'")
             wRow.Item("EmpresaDestino") = varEmpresaDestino
             wRow.Item("UsuarioId") = varUsuario.Id
             wRow.Item("Funcao") = varCodigoFuncao
