@@ -99,14 +99,16 @@ Public Class cWinInfo
     Public Shared Function GetWindowsVersion() As String
 
         GetWindowsVersion = ""
-        Dim query As New ManagementObjectSearcher("Select * From Win32_OperatingSystem")
-        Dim resultados As ManagementObjectCollection = query.Get()
+        Using query As New ManagementObjectSearcher("Select * From Win32_OperatingSystem")
+            Using resultados As ManagementObjectCollection = query.Get()
 
-        For Each os As ManagementObject In resultados
-            ' If WMI returns more than one instance, only the last is kept. InstallDate is the raw
-            ' WMI date text.
-            GetWindowsVersion = os("Caption") & "   V." & os("BuildNumber") & "   Inst." & os("InstallDate")
-        Next
+                For Each os As ManagementObject In resultados
+                    ' If WMI returns more than one instance, only the last is kept. InstallDate is the raw
+                    ' WMI date text.
+                    GetWindowsVersion = os("Caption") & "   V." & os("BuildNumber") & "   Inst." & os("InstallDate")
+                Next
+            End Using
+        End Using
 
         GetWindowsVersion = GetWindowsVersion
 
@@ -259,7 +261,7 @@ Public Class cWinInfo
             objC.InvokeMethod("Rename", obj)
         Catch ex As Exception
         End Try
-        SetComputerName(varNomeNovo)
+        TrocaNomeComputador = SetComputerName(varNomeNovo)
     End Function
     Public Shared Function GetNomeComputador() As String
         GetNomeComputador = System.Environment.MachineName
