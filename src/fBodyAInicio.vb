@@ -2,6 +2,7 @@ Public Class fBodyAInicio
 
     Dim vLoad As Boolean = False
     Dim vlADOCom As cBancoDados
+    Dim vUltimoDesloga As String = ""
 
     Private Sub fMe_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
 
@@ -58,8 +59,11 @@ Public Class fBodyAInicio
 
     Private Sub Desloga()
         ' Timer1 ticks every second, so each logout minute calls this about 60 times. The message
-        ' text stops the repeats.
+        ' text and the recorded logout minute stop the repeats.
         If lblMensagem.Text = "Auto deslogado." Then Exit Sub
+        Dim vMinuto As String = Date.Now.ToString("yyyyMMddHHmm")
+        If vMinuto = vUltimoDesloga Then Exit Sub
+        vUltimoDesloga = vMinuto
         lblMensagem.Text = "Auto deslogado."
         fPrincipal.WindowState = FormWindowState.Normal
         fPrincipal.Select()
