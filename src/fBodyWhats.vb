@@ -4,6 +4,7 @@ Imports HtmlAgilityPack
 Public Class fBodyWhats
 
     Dim vLoad As Boolean = False
+    Dim vFontLancar As Drawing.Font = Nothing
 
     Private Sub fMe_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' This places the form a third of the way down the free space; for example, a body 800
@@ -115,9 +116,9 @@ Public Class fBodyWhats
         ' se já não houver na lista, inclui
         Dim Existe As Boolean = False
         For i As Integer = 0 To fPrincipal.lstContatos.Items.Count - 1
-            ' InStr matches substrings, so a name already inside an existing entry (even inside
-            ' its timestamp) counts as present and is not added again.
-            If InStr(fPrincipal.lstContatos.Items(i), lblContato.Text) <> 0 Then
+            ' The name part after the "HH:mm:ss - " prefix must match exactly for the contact
+            ' to count as present.
+            If Mid(CStr(fPrincipal.lstContatos.Items(i)), 12) = lblContato.Text Then
                 Existe = True
                 Exit For
             End If
@@ -132,6 +133,8 @@ Public Class fBodyWhats
             ' 30 pt, with no upper limit.
             Dim MinhaFont As New Drawing.Font("Segoe UI", fPrincipal.lstContatos.Items.Count)
             fPrincipal.lblLancar.Font = MinhaFont
+            If vFontLancar IsNot Nothing Then vFontLancar.Dispose()
+            vFontLancar = MinhaFont
 
             If fPrincipal.lstContatos.Items.Count > 15 Then
                 fPrincipal.lblLancar.ForeColor = Color.Yellow
