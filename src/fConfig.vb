@@ -96,6 +96,7 @@ Public Class fConfig
         If vlADOCom.OpenBD("") = False Then
             MsgBox("Problemas ao conectar servidor de dados.", vbInformation + vbOKOnly, "Aviso")
             Me.Close()
+            Exit Sub
         End If
 
         ' vLoad limits Active_Load to the first activation.
