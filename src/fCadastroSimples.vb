@@ -38,7 +38,7 @@ Public Class fCadastroSimples
             vLoad = True
             'ajusta o local no pai
             Me.Top = CInt(fPrincipal.Top + fPrincipal.pnlTitulo.Height + ((fPrincipal.pnlBody.Height - Me.Height) / 4))
-            Me.Left = CInt((fPrincipal.Width - Me.Width) / 2)
+            Me.Left = CInt(fPrincipal.Left + (fPrincipal.Width - Me.Width) / 2)
             'Coloca uma linha ou a borda
             Application.DoEvents()
             mForms.cForms.DrawBoderAddPnl(Me.pnlBody, Color.Silver)

@@ -55,8 +55,8 @@ Public Class fCorAzul
         Me.Left = fPrincipal.Left + fPrincipal.pnlMenuLFixo.Width + 20 ' Alinha este form ao formularo pai
 
         ' Pulls the form back so its right edge stays 4 px inside the parent.
-        If Me.Left + Me.Width > fPrincipal.Width Then   ' Para caso frm tenha saido do form
-            Me.Left = fPrincipal.Width - Me.Width - 4
+        If Me.Left + Me.Width > fPrincipal.Left + fPrincipal.Width Then   ' Para caso frm tenha saido do form
+            Me.Left = fPrincipal.Left + fPrincipal.Width - Me.Width - 4
         End If
 
         ' Load runs before the first Activated, so the connection is chosen before Activated opens
