@@ -201,7 +201,8 @@ Public Class fTerminal
         Dim vEndereco As String = prObjeto("Endereco")
         Dim vNumero As String = prObjeto("Numero")
         Dim vBairro As String = prObjeto("Bairro")
-        Dim vMunicipio As String = prObjeto("Municiio")
+        Dim vMunicipio As String = prObjeto("Municipio")
+        Dim vUF As String = prObjeto("UF")
         Dim vCep As String = prObjeto("CEP")
         vCPF = Format_CPFCNPJ(vCPF)
 
@@ -213,8 +214,11 @@ Public Class fTerminal
             vDataRowEmp.Item("Nome") = vNome
             vDataRowEmp.Item("NomeFantasia") = vNomeFantasia
             vDataRowEmp.Item("Endereco") = vEndereco
-            vDataRowEmp.Item("Municipio") = "Bagé"
-            vDataRowEmp.Item("UF") = "RS"
+            vDataRowEmp.Item("Numero") = vNumero
+            vDataRowEmp.Item("Bairro") = vBairro
+            vDataRowEmp.Item("CEP") = vCep
+            vDataRowEmp.Item("Municipio") = vMunicipio
+            vDataRowEmp.Item("UF") = vUF
             vgADOComLoc.UpdateRow()
         End If
 
@@ -313,7 +317,7 @@ Public Class fTerminal
         vContentPOST += "'KeyINI':'" & lblKeyIni.Text & "',"
 
         If IsNothing(vgEmpresaDados) = False Then
-            vContentPOST += "'NomeFantasia':'" & vgEmpresaDados.NomeFantasia & "',"
+            vContentPOST += "'NomeFantasia':'" & vgEmpresaDados.NomeFantasia.Replace("'", "") & "',"
         Else
             vContentPOST += "'NomeFantasia':'-',"
         End If
@@ -466,6 +470,10 @@ Public Class fTerminal
             Try
                 Process.Start(ProcStartHide)
             Catch
+                lblStatus.Text = "**Erro : servidor NÃO instalado."
+                Application.DoEvents()
+                MsgBox("Não foi possível iniciar a instalação do servidor.", MsgBoxStyle.Information, "Aviso")
+                Exit Sub
             End Try
             TempoMilisec(5000, True)
 
