@@ -54,6 +54,7 @@ Public Class fUsuarios
         If Not vlADOCom.OpenBD("") Then
             MsgBox("Problemas ao conectar servidor de dados.", MsgBoxStyle.Information, "Aviso")
             Close()
+            Exit Sub
         End If
         If Not vLoad Then
             Active_Load()
@@ -154,6 +155,10 @@ Public Class fUsuarios
         txtNome.Text = ""
         txtGrupo.Text = ""
         txtSenha.Text = ""
+        chkAtivo.Checked = True
+        chkAdmin.Checked = False
+        chkVendedor.Checked = False
+        cCombobox.SetIndex(cboSetor, "", -1)
 
         If Not IsNumeric(txtCodUsuario.Text) Then Exit Sub
         txtCodUsuario.Text = Format(txtCodUsuario.Text * 1, "000")
