@@ -15,7 +15,7 @@ Module mBDRaldevel
         ' Without a code, the row with Id 1 is used.
         Dim vWhere As String = "empresas.Id = '1'"
         If varCodigo <> "" Then
-            vWhere = "Codigo = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(varCodigo) & "'"
+            vWhere = "empresas.Codigo = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(varCodigo) & "'"
         End If
 
         vSql &= vWhere
