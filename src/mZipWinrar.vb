@@ -126,6 +126,7 @@ Module mZipWinrar
 
             sMsg = "Unable to open the Archieve -2 !!!" & vbNewLine & strFileName
             System.Windows.Forms.MessageBox.Show(sMsg)
+            Exit Sub
         End If
 
         While RARReadHeader(hArcData, RAR_Header) = 0
@@ -139,8 +140,7 @@ Module mZipWinrar
 
                 MsgX = "Unable to open the Archieve -3!!!" & vbNewLine & strFileName
                 System.Windows.Forms.MessageBox.Show(MsgX)
-                On Error Resume Next
-                Kill(strFileName)
+                Exit While
 
 
             End If
