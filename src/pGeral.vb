@@ -162,10 +162,17 @@ Public Class pGeral
     End Sub
 
     Private Sub grdPesquisa_SelectionChanged(sender As Object, e As EventArgs) Handles grdPesquisa.SelectionChanged
-        On Error Resume Next
+        lblCodigo.Text = ""
+        lblDescricao.Text = ""
 
-        lblCodigo.Text = grdPesquisa.Rows(grdPesquisa.CurrentRow.Index).Cells(0).FormattedValue.ToString
-        lblDescricao.Text = grdPesquisa.Rows(grdPesquisa.CurrentRow.Index).Cells(vCampoLike).FormattedValue.ToString
+        If grdPesquisa.CurrentRow Is Nothing OrElse grdPesquisa.Columns.Count = 0 Then
+            Exit Sub
+        End If
+
+        lblCodigo.Text = Convert.ToString(grdPesquisa.Rows(grdPesquisa.CurrentRow.Index).Cells(0).FormattedValue)
+        If Not String.IsNullOrEmpty(vCampoLike) AndAlso grdPesquisa.Columns.Contains(vCampoLike) Then
+            lblDescricao.Text = Convert.ToString(grdPesquisa.Rows(grdPesquisa.CurrentRow.Index).Cells(vCampoLike).FormattedValue)
+        End If
 
     End Sub
 
