@@ -6,7 +6,7 @@ Imports System.Xml.Linq
 Public Class ConectorTests
 
     Private Const Chave As String = "43241211222333000181550010000001231123456789"
-    Private ReadOnly vPasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "pnconector-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly vPasta As String = IO.Path.Combine(IO.Path.GetTempPath(), "pn.conector-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         Ambiente.Prepara()

@@ -48,6 +48,10 @@ Public Class EstoqueContasTests
         cBDEstoque.Gera_Inventario(varBD, New Date(2024, 2, 29))
         Assert.Equal("12|A|20240229", Valor("Select concat_ws('|', EstoqueContado, Fechado, DataInventarioIND) from produtos_inventario Where DataInventario = '2024-02-29'"))
         Assert.Equal("12", Saldo("P1"))
+        ' Run again after a late sale of that month: the count starts from the inventory before the date.
+        Executa("Insert into produtos_movestoquef (DataMovimento, CodigoLoja, CodigoProduto, Quantidade, TipoES, CustoFiscal, Calc_SaldoEstoque) values ('2024-02-25', '000001', 'P1', 2, 'S', 3, 10)")
+        cBDEstoque.Gera_Inventario(varBD, New Date(2024, 2, 29))
+        Assert.Equal("10", Valor("Select group_concat(EstoqueContado) from produtos_inventario Where DataInventario = '2024-02-29'"))
         varBD.Dispose()
     End Sub
 
@@ -69,11 +73,11 @@ Public Class EstoqueContasTests
     <Fact>
     Sub Mensais_do_mes_uma_vez()
         Executa("Insert into contas_mensais (CodigoParticipante, TipoRP, TipoCobranca, CPlanoContas, ValorParcela, Observacao, VencimentoInicial) values " &
-                "('000003', 'P', 'BOLETO', '201', 80, 'Internet', '2024-01-31'), ('000004', 'R', 'PIX', '101', 50, 'Mensalidade', '2024-01-10')")
+                "('000003', 'P', 'BOLETO', '201', 80, 'Internet', '2024-01-31'), ('000004', 'R', 'PIX', '101', 50, 'Mensalidade', '2024-01-10'), ('000005', 'P', 'PIX', NULL, 30, NULL, '2024-01-05')")
         Dim varBD As New cBancoDados(Nothing)
         cContasRP.GeraMensais("202402", varBD)
         cContasRP.GeraMensais("202402", varBD)
-        Assert.Equal("2024-02-29|000003|80;2024-02-10|000004|50",
+        Assert.Equal("2024-02-29|000003|80;2024-02-10|000004|50;2024-02-05|000005|30",
                      Valor("Select group_concat(concat_ws('|', Vencimento, CodigoParticipante, ValorParcela) order by CodigoParticipante separator ';') from contas_rp"))
         varBD.Dispose()
     End Sub

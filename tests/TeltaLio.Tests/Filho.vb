@@ -9,7 +9,7 @@
 ''' it opens; it exits with 1 when closing did not end the program;
 ''' "deslogar", started by faketime before 12:25, signs an attendant in on the home and runs its
 ''' clock past 12:25; it exits with 0 when the clock shows the time and the attendant was logged
-''' out once.
+''' out once, and that signing in again within that minute keeps the attendant in.
 ''' </summary>
 Module Filho
 
@@ -49,8 +49,14 @@ Module Filho
                 Do While Date.Now < varFim
                     Processa()
                 Loop
-                Dim varLinhas As Integer = varInicio.lstAtividades.Items.Cast(Of Object).Count(Function(varItem) varItem.ToString().EndsWith(" - Auto deslogado"))
-                Environment.Exit(If(varLinhas = 1 AndAlso Not varPrincipal.btnMWhats.Enabled AndAlso Not varPrincipal.btnMSIWeb.Enabled AndAlso varInicio.Visible AndAlso CDate(varInicio.lblHora.Text) > varFim.AddSeconds(-3), 0, 1))
+                Dim varLinhas As Func(Of Integer) = Function() varInicio.lstAtividades.Items.Cast(Of Object).Count(Function(varItem) varItem.ToString().EndsWith(" - Auto deslogado"))
+                Dim varDeslogou As Boolean = varLinhas() = 1 AndAlso Not varPrincipal.btnMWhats.Enabled AndAlso Not varPrincipal.btnMSIWeb.Enabled AndAlso varInicio.Visible AndAlso CDate(varInicio.lblHora.Text) > varFim.AddSeconds(-3)
+                EntraAtendente("Maria")
+                varFim = varFim.AddSeconds(3)
+                Do While Date.Now < varFim
+                    Processa()
+                Loop
+                Environment.Exit(If(varDeslogou AndAlso varPrincipal.btnMWhats.Enabled AndAlso varLinhas() = 1, 0, 1))
         End Select
     End Sub
 

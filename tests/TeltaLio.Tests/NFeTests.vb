@@ -25,8 +25,8 @@ Public Class NFeTests
         Return IO.Path.Combine(App_Path(), "Amostras", varNome)
     End Function
 
-    Private Function Leia(varNome As String) As NFe_VeltaTia
-        Dim varCopia As String = IO.Path.Combine(vPasta, varNome)
+    Private Function Leia(varNome As String, Optional varCopiaNome As String = Nothing) As NFe_VeltaTia
+        Dim varCopia As String = IO.Path.Combine(vPasta, If(varCopiaNome, varNome))
         IO.File.Copy(Amostra(varNome), varCopia, True)
         Dim varNFe As New NFe_VeltaTia
         varNFe.Conector.Path_Conector = vPasta
@@ -99,6 +99,11 @@ Public Class NFeTests
         varNFe.Conector.Retorno_Situacao_Mensagem = "Autorizado o uso da NF-e"
         varNFe.Grava_AtualizacaoSefaz(varBD)
         Assert.Equal("100|Autorizado o uso da NF-e|00", Valor("Select concat_ws('|', CodigoRetornoSEFAZ, DescricaoRetornoSEFAZ, Situacao) from dfec"))
+        Dim varCodigo As String = Valor("Select CodigoNF from dfec")
+        varNFe.NFeIDE.NumeroNFe = "123"
+        varNFe.NFeIDE.CodigoNF = ""
+        Assert.True(varNFe.Grava_DFe(varBD, varID, ""))
+        Assert.Equal("1|" & varCodigo & "|" & varCodigo, Valor("Select concat_ws('|', count(*), CodigoNF, substr(ChaveDFe, 36, 8)) from dfec"))
         varBD.Dispose()
     End Sub
 
@@ -123,11 +128,19 @@ Public Class NFeTests
         Assert.Equal(2, varNFe.NFePagamento.ListaPagamentos.Count)
         varNFe.GeraNFCePDF()
         Dim varTexto As String = TextoPDF(varNFe.Conector.Path_DocumentoPDF)
-        For Each varEsperado As String In {"Caneta azul", "Borracha branca", "Dinheiro", "Cartão de Crédito", "8,00"}
+        For Each varEsperado As String In {"Caneta azul", "Borracha branca", "Dinheiro", "Cartão de Crédito", "8,00", "Insc. Est. : 010/0012345"}
             Assert.Contains(varEsperado, varTexto)
         Next
         Assert.Matches("12\.741 /2012\)\s+1,35", varTexto)
         Assert.Equal(varURL, Decodifica(varNFe.Conector.Path_DocumentoPDF, ZXing.BarcodeFormat.QR_CODE))
+
+        ' Another casing of .xml keeps the XML, and a nine-digit state registration is printed.
+        Dim varMista As NFe_VeltaTia = Leia("nfce65.xml", "mista.Xml")
+        varMista.NFeEmitente.InscricaoEstadual = "123456789"
+        varMista.GeraNFCePDF()
+        Assert.EndsWith("mista.pdf", varMista.Conector.Path_DocumentoPDF)
+        Assert.Contains("<qrCode>", IO.File.ReadAllText(IO.Path.Combine(vPasta, "mista.Xml")))
+        Assert.Contains("123/456789", TextoPDF(varMista.Conector.Path_DocumentoPDF))
     End Sub
 
     ''' <summary>

@@ -49,6 +49,14 @@ Public Class TelasCadastroTests
         varTela.btnGravar.PerformClick()
         Assert.Equal("1", Valor("Select count(*) from usuarios Where Nome = 'João Pedro' and Codigo = '002' and Ativo = 0"))
         Assert.NotEqual(cFuncoes.Cripto("abc"), Valor("Select Senha from usuarios Where Codigo = '002'"))
+
+        ' A new code typed after the administrator was shown starts as a plain user.
+        Digita(varTela.txtCodUsuario, "1")
+        Assert.True(varTela.chkAdmin.Checked)
+        Digita(varTela.txtCodUsuario, "7")
+        Digita(varTela.txtNome, "Lia")
+        varTela.btnGravar.PerformClick()
+        Assert.Equal("0", Valor("Select Administrador from usuarios Where Nome = 'Lia'"))
     End Sub
 
     Private Sub btnGravarSemNome(varTela As fUsuarios)
@@ -112,6 +120,11 @@ Public Class TelasCadastroTests
         varLinha.Cells("colbAcesso").Value = False
         varTela.btnASalvar.PerformClick()
         Assert.Equal("0", Valor("Select count(*) from usuarios_acessos Where UsuarioId = 3 and TipoAcesso = 1"))
+
+        ' Caio's access in this company does not answer for another one.
+        Dim varCaio As cUsuario = cUsuario.Procura_UsuarioID("4", vgADOComLoc)
+        Assert.False(cUsuario.Usuario_Acesso("45.997.418/0001-53", "Cadastro de Clientes", "ClientesAtivo.Atualizar", varCaio, vgADOComLoc))
+        Assert.True(cUsuario.Usuario_Acesso(vgEmpresaDados.CNPJ, "Cadastro de Clientes", "ClientesAtivo.Atualizar", varCaio, vgADOComLoc))
     End Sub
 
     <Fact>
@@ -172,6 +185,8 @@ Public Class TelasCadastroTests
         Assert.Equal("001", cUsuario.Procura_UsuarioID("1", varBD).Codigo)
         Assert.Null(cUsuario.Procura_UsuarioID("99", varBD))
         Assert.Null(cUsuario.Procura_UsuarioKey("nada", varBD))
+        Executa("Insert into usuarios (Codigo, Nome, keystring) values ('002', 'Novo', '')")
+        Assert.Null(cUsuario.Procura_UsuarioKey("", varBD))
         varBD.Dispose()
     End Sub
 

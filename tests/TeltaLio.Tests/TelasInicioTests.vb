@@ -40,12 +40,12 @@ Public Class TelasInicioTests
         varPrincipal.btnMWhats.PerformClick()
         Processa()
         Dim varWhats As fBodyWhats = Telas.fBodyWhats
-        For Each varNome As String In {"João Pereira", "Ana Lima", "João Pereira"}
+        For Each varNome As String In {"João Pereira", "Ana Lima", "João Pereira", "Ana"}
             AbreConversa(varNome)
             Assert.True(Espera(Function() varWhats.btnContato.Text = "Whats - " & varNome, 5))
         Next
         AbreConversa("")
-        Assert.Equal("João Pereira|Ana Lima", String.Join("|", varPrincipal.lstContatos.Items.Cast(Of String).Select(Function(varItem) varItem.Substring(11))))
+        Assert.Equal("João Pereira|Ana Lima|Ana", String.Join("|", varPrincipal.lstContatos.Items.Cast(Of String).Select(Function(varItem) varItem.Substring(11))))
         Assert.False(varPrincipal.lblLancar.Visible)
     End Sub
 
