@@ -117,7 +117,7 @@ Public Class cDown
     ''' <summary>
     ''' Besides updating the status, this keeps the wait loop in Web_Down alive.
     ''' </summary>
-    Private Sub dpc(sender As Object, e As DownloadProgressChangedEventArgs) Handles httpClient.DownloadProgressChanged
+    Private Sub httpClient_DownloadProgressChanged(sender As Object, e As DownloadProgressChangedEventArgs) Handles httpClient.DownloadProgressChanged
         If Not IsNothing(lblStatus) Then lblStatus.Text = "Baixando arquivo " & varArquivo & " ... " & e.ProgressPercentage & "%"
         varBaixando = True
         varStatusDown = "Baixando arquivo " & varArquivo & " ... " & e.ProgressPercentage & "%"

@@ -6,26 +6,26 @@ Public Class fManutencao
     'MOVER FORM --------------------------
     Private Sub lblTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles lblTitulo.MouseMove
         If e.Button = Windows.Forms.MouseButtons.None Then
-            p = e.X
-            q = e.Y
+            ClickAnteriorX = e.X
+            ClickAnteriorY = e.Y
         Else
-            Me.Left += e.X - p
-            Me.Top += e.Y - q
+            Me.Left += e.X - ClickAnteriorX
+            Me.Top += e.Y - ClickAnteriorY
         End If
     End Sub
     Private Sub pnlTitulo_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlTitulo.MouseMove
         If e.Button = Windows.Forms.MouseButtons.None Then
-            r = e.X
-            s = e.Y
+            ClickAnteriorPainelX = e.X
+            ClickAnteriorPainelY = e.Y
         Else
-            Me.Left += (e.X - r)
-            Me.Top += (e.Y - s)
+            Me.Left += (e.X - ClickAnteriorPainelX)
+            Me.Top += (e.Y - ClickAnteriorPainelY)
         End If
     End Sub
-    Dim p As Single
-    Dim q As Single
-    Dim r As Single
-    Dim s As Single
+    Dim ClickAnteriorX As Single
+    Dim ClickAnteriorY As Single
+    Dim ClickAnteriorPainelX As Single
+    Dim ClickAnteriorPainelY As Single
     '----------------------------------
 
     'BOTÕES BARRA TITULO
