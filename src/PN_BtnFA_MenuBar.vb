@@ -508,8 +508,7 @@ Partial Public Class PN_BtnFA
                     End If
                 End If
                 ' Siblings are told apart by reference, so only this button is skipped. Setting a
-                ' sibling to False takes the Else branch, so the loop does
-                ' not recurse further.
+                ' sibling to False takes the Else branch, so the loop does not recurse further.
                 Dim vControl As Control = Me.Parent
                 If Not IsNothing(vControl) Then
                     For varCont As Integer = 0 To vControl.Controls.Count - 1

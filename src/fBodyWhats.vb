@@ -118,7 +118,7 @@ Public Class fBodyWhats
         For i As Integer = 0 To fPrincipal.lstContatos.Items.Count - 1
             ' The name part after the "HH:mm:ss - " prefix must match exactly for the contact
             ' to count as present.
-            If Mid(CStr(fPrincipal.lstContatos.Items(i)), 12) = lblContato.Text Then
+            If Mid(fPrincipal.lstContatos.Items(i), 12) = lblContato.Text Then
                 Existe = True
                 Exit For
             End If
