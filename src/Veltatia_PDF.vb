@@ -568,18 +568,14 @@ Partial Public Class Veltatia_PDF
                 ' Confere Cabeçalhos
                 If varImprimeCabecalho Then
                     Imprime_CabecalhoGrid(GRDColunas, varLabel)
-                    _PosTop = varCursorTop
-                    _PosLeft = varCursorLeft
-                    _PosLeft += espacamentoRows
-                    varCursorLeft = _PosLeft
-                    varLabel._Top = _PosLeft
+                    varCursorLeft += espacamentoRows
+                    varLabel._Top = varCursorLeft
                     varImprimeCabecalho = False
                 End If
                 PDFText = varLabel
                 Imprime_Texto()
-                _PosTop = varCursorTop
+                _PosTop = varCursorTop + varColumn._Width
                 _PosLeft = varCursorLeft
-                _PosTop += varColumn._Width
 
                 ' A column marked _QuebraLinha sends the following columns to a new line within
                 ' the same row.
