@@ -165,9 +165,7 @@ Public Class pGeral
         lblCodigo.Text = ""
         lblDescricao.Text = ""
 
-        If grdPesquisa.CurrentRow Is Nothing OrElse grdPesquisa.Columns.Count = 0 Then
-            Exit Sub
-        End If
+        If grdPesquisa.CurrentRow Is Nothing Then Exit Sub
 
         lblCodigo.Text = Convert.ToString(grdPesquisa.Rows(grdPesquisa.CurrentRow.Index).Cells(0).FormattedValue)
         If Not String.IsNullOrEmpty(vCampoLike) AndAlso grdPesquisa.Columns.Contains(vCampoLike) Then
