@@ -197,23 +197,23 @@ Public Class fManutencao
             Me.lblStatus.Text = "Corrigindo codificação... " & vDt.Rows.Count - iRow
             Application.DoEvents()
             If vCodOld <> vCodNew Then
-                vSQL = "Update contas_rp set CodigoParticipante = '" & vCodNew & "' Where CodigoParticipante = '" & vCodOld & "'"
+                vSQL = "Update contas_rp set CodigoParticipante = 'X" & vCodNew & "' Where CodigoParticipante = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
-                vSQL = "Update VendaC set CodigoCliente = '" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
+                vSQL = "Update VendaC set CodigoCliente = 'X" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
-                vSQL = "Update caixa_demonstrativo set CodigoParticipante = '" & vCodNew & "' Where CodigoParticipante = '" & vCodOld & "'"
+                vSQL = "Update caixa_demonstrativo set CodigoParticipante = 'X" & vCodNew & "' Where CodigoParticipante = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
-                vSQL = "Update condicionalc set CodigoCliente = '" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
+                vSQL = "Update condicionalc set CodigoCliente = 'X" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
-                vSQL = "Update fiscalc set CodigoParticipante = '" & vCodNew & "' Where CodigoParticipante = '" & vCodOld & "'"
+                vSQL = "Update fiscalc set CodigoParticipante = 'X" & vCodNew & "' Where CodigoParticipante = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
-                vSQL = "Update orcamentoc set CodigoCliente = '" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
+                vSQL = "Update orcamentoc set CodigoCliente = 'X" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
-                vSQL = "Update pagamentos set CodigoCliente = '" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
+                vSQL = "Update pagamentos set CodigoCliente = 'X" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
-                vSQL = "Update produtos_fornecedores set CodigoFornecedor = '" & vCodNew & "' Where CodigoFornecedor = '" & vCodOld & "'"
+                vSQL = "Update produtos_fornecedores set CodigoFornecedor = 'X" & vCodNew & "' Where CodigoFornecedor = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
-                vSQL = "Update pvendac set CodigoCliente = '" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
+                vSQL = "Update pvendac set CodigoCliente = 'X" & vCodNew & "' Where CodigoCliente = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
                 vSQL = "Update Clientes set Codigo = 'X" & vCodNew & "' Where Codigo = '" & vCodOld & "'"
                 vlADOCom.Comando_SQL(vSQL, False)
@@ -222,6 +222,11 @@ Public Class fManutencao
         Next
         vSQL = "Update Clientes set Codigo = mid(Codigo,2,99) Where Codigo like 'X%'"
         vlADOCom.Comando_SQL(vSQL, False)
+        For Each vTabela As String In {"contas_rp.CodigoParticipante", "VendaC.CodigoCliente", "caixa_demonstrativo.CodigoParticipante", "condicionalc.CodigoCliente", "fiscalc.CodigoParticipante",
+                                       "orcamentoc.CodigoCliente", "pagamentos.CodigoCliente", "produtos_fornecedores.CodigoFornecedor", "pvendac.CodigoCliente"}
+            Dim vCampo As String = vTabela.Split(".")(1)
+            vlADOCom.Comando_SQL("Update " & vTabela.Split(".")(0) & " set " & vCampo & " = mid(" & vCampo & ",2,99) Where " & vCampo & " like 'X%'", False)
+        Next
 
         Me.lblStatus.Text = "OK, codificação feita."
     End Sub
@@ -313,7 +318,7 @@ Public Class fManutencao
                     vContaN.Observacao = Observacao
                     vContaN.Vencimento = CDate(vVencimento)
                     vContaN.ValorParcela = CDbl(Valor)
-                    cContasRP.Grava_Conta(vContaN, vlADOCom)
+                    cContasRP.Grava_Conta(vContaN, mVariaveisG.vgADOComLoc)
 
                 End If
             End If
@@ -323,6 +328,8 @@ Public Class fManutencao
     End Sub
 
     Private Sub btnCodProdutos_Click(sender As Object, e As EventArgs) Handles btnCodProdutos.Click
+        If chkTecnico.Checked = False Then Exit Sub
+        If txtSenha.Text <> LblSenha.Text Then Exit Sub
         Dim vSQL As String
 
         vSQL = "Select * from Produtos order by CodigoProduto"
@@ -340,7 +347,7 @@ Public Class fManutencao
             End If
         Next
         Me.lblStatus.Text = ""
-        vSQL = "Select * from Produtos Order by CodigoProduto Desc"
+        vSQL = "Select * from Produtos Order by CodigoProduto * 1 Desc"
         Dim dt2 As DataTable = vlADOCom.FillTable(vSQL)
         Dim vCodNext As Integer = "9999999"
         For iRow As Integer = 0 To dt2.Rows.Count - 1

@@ -98,6 +98,10 @@ Public Class TelasSistemaTests
         varTela.btnMigReceber.PerformClick()
         Assert.False(varTela.btnMigReceber.Visible)
         Assert.Equal(varAntes, Valor("Select count(*) from contas_rp"))
+        Executa("Truncate table produtos")
+        Executa("Insert into produtos (Id, CodigoProduto, Descricao) values (1, 'ABC', 'Sem codigo')")
+        varTela.btnCodProdutos.PerformClick()
+        Assert.Equal("1:ABC", Valor("Select group_concat(concat(Id, ':', CodigoProduto)) from produtos"))
         Dim varMensagem As Func(Of Integer) = Responde("Aviso", "No", 3)
         varTela.btnAMigracao.PerformClick()
         Assert.Equal(1, varMensagem())
@@ -128,15 +132,15 @@ Public Class TelasSistemaTests
         For Each varTabela As String In {"clientes", "contas_rp", "vendac", "pvendac", "orcamentoc", "condicionalc", "pagamentos", "fiscalc", "caixa_demonstrativo", "produtos_fornecedores"}
             Executa("Truncate table " & varTabela)
         Next
-        Executa("Insert into clientes (Id, Codigo, Nome) values (1, '1', 'Ana'), (2, '000002', 'Beto')")
-        Executa("Insert into vendac (CodigoCliente) values ('1'), ('000002')")
+        Executa("Insert into clientes (Id, Codigo, Nome) values (1, '1', 'Ana'), (2, '000002', 'Beto'), (3, '000004', 'Caio'), (4, '000003', 'Duda')")
+        Executa("Insert into vendac (CodigoCliente) values ('1'), ('000002'), ('000004'), ('000003')")
         Executa("Insert into fiscalc (CodigoParticipante) values ('1')")
         Executa("Insert into contas_rp (CodigoParticipante) values ('1')")
         Dim varTela As fManutencao = AbreManutencao(Nothing)
         varTela.btnCodClientes.PerformClick()
         Assert.Equal("OK, codificação feita.", varTela.lblStatus.Text)
-        Assert.Equal("000001|000002", Valor("Select group_concat(Codigo order by Id separator '|') from clientes"))
-        Assert.Equal("000001|000002", Valor("Select group_concat(CodigoCliente order by Id separator '|') from vendac"))
+        Assert.Equal("000001|000002|000003|000004", Valor("Select group_concat(Codigo order by Id separator '|') from clientes"))
+        Assert.Equal("000001|000002|000003|000004", Valor("Select group_concat(CodigoCliente order by Id separator '|') from vendac"))
         Assert.Equal("000001", Valor("Select CodigoParticipante from fiscalc"))
         Assert.Equal("000001", Valor("Select CodigoParticipante from contas_rp"))
     End Sub
@@ -144,10 +148,12 @@ Public Class TelasSistemaTests
     <Fact>
     Sub Renumera_produtos_pelo_codigo()
         Executa("Truncate table produtos")
-        Executa("Insert into produtos (Id, CodigoProduto, Descricao) values (1, '000020', 'Caneta'), (2, 'ABC', 'Sem codigo'), (3, '000005', ''), (4, '000010', 'Lapis')")
+        Executa("Insert into produtos (Id, CodigoProduto, Descricao) values (1, '000020', 'Caneta'), (2, 'ABC', 'Sem codigo'), (3, '000005', ''), (4, '000010', 'Lapis'), (5, '9', 'Borracha')")
         Dim varTela As fManutencao = AbreManutencao(Nothing)
+        Dim varMensagem As Func(Of Integer) = Responde("TeltaLio", "OK")
         varTela.btnCodProdutos.PerformClick()
-        Assert.Equal("10:000010|20:000020", Valor("Select group_concat(concat(Id, ':', CodigoProduto) order by Id separator '|') from produtos"))
+        Assert.Equal(0, varMensagem())
+        Assert.Equal("9:9|10:000010|20:000020", Valor("Select group_concat(concat(Id, ':', CodigoProduto) order by Id separator '|') from produtos"))
     End Sub
 
     <Fact>
@@ -162,13 +168,23 @@ Public Class TelasSistemaTests
             "2024-07-05;Conta de luz;x;201;LUZ SA;150;x;DOC1;x;x;5;Aberto;x;",
             "2024-07-06;Aluguel;x;202;Imóveis Ltda;900;x;DOC2;x;x;6;Aberto;x;",
             "2024-07-07;Agua;x;203;AGUA SA;80;x;DOC3;x;x;7;Pago;x;"})
-        Dim varTela As fManutencao = AbreManutencao(Nothing)
-        varTela.tabAbas.SelectedTab = varTela.TabPage1
-        Dim varMensagem As Func(Of Integer) = Responde("Aviso", "Yes", 3)
-        varTela.btnImportar.PerformClick()
-        Assert.Equal(3, varMensagem())
-        Assert.Equal(varTela.TabPage5, varTela.tabAbas.SelectedTab)
-        varTela.btnCSVContaPagar.PerformClick()
+        ' With the web server mode on, the clients and their accounts stay in the same (local) database.
+        Dim varWeb As cBancoDados = vgADOComWeb
+        vgADOComWeb = New cBancoDados("server=localhost;database=veltatia;user id=veltatia;password=veltatia;SslMode=None;pooling=false")
+        varServidorWebBool = True
+        Dim varTela As fManutencao
+        Try
+            varTela = AbreManutencao(Nothing)
+            varTela.tabAbas.SelectedTab = varTela.TabPage1
+            Dim varMensagem As Func(Of Integer) = Responde("Aviso", "Yes", 3)
+            varTela.btnImportar.PerformClick()
+            Assert.Equal(3, varMensagem())
+            Assert.Equal(varTela.TabPage5, varTela.tabAbas.SelectedTab)
+            varTela.btnCSVContaPagar.PerformClick()
+        Finally
+            varServidorWebBool = False
+            vgADOComWeb = varWeb
+        End Try
         Assert.Equal("OK", varTela.lblStatus.Text)
         Assert.Equal("000002", Valor("Select Codigo from clientes Where Nome = 'Imoveis Ltda'"))
         Assert.Equal("000001|P|2024-07-05|150|201|5|DOC1;000002|P|2024-07-06|900|202|6|DOC2",
