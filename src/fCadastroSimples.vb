@@ -106,7 +106,7 @@ Public Class fCadastroSimples
         End If
         'comeco a transacao
         vlADOCom.TransactionExec(True)
-        Dim vlRow As DataRow = vlADOCom.FindRow(vTabela, "Id = '" & Replace(lblID.Text, "'", "''") & "'")
+        Dim vlRow As DataRow = vlADOCom.FindRow(vTabela, "Codigo = '" & Replace(lblID.Text, "'", "''") & "'")
         'atribui as variaveis
         vlRow.Item("Codigo") = txtCodigo.Text
         vlRow.Item(vCampoDescricao) = txtDescricao.Text

@@ -153,6 +153,14 @@ Public Class TelasCadastroTests
         Digita(varTela.txtDescricao, "Estoque")
         varTela.btnGravar.PerformClick()
         Assert.Equal("001 Balcão;002 Caixa Central;003 Estoque", Valor("Select group_concat(concat_ws(' ', Codigo, Grupo) order by Id separator ';') from usu_grupos"))
+
+        ' A code that is not its row's id: the loaded row is the one saved.
+        Executa("Insert into usu_grupos (Id, Codigo, Grupo) values (10, '005', 'Deposito')")
+        Digita(varTela.txtCodigo, "5")
+        varTela.GetType().GetMethod("Procura_Registro").Invoke(varTela, Nothing)
+        Digita(varTela.txtDescricao, "Deposito Sul")
+        varTela.btnGravar.PerformClick()
+        Assert.Equal("4|Deposito Sul", Valor("Select concat(count(*), '|', max(if(Id = 10, Grupo, ''))) from usu_grupos"))
     End Sub
 
     <Fact>
