@@ -77,7 +77,7 @@ Public Class cHTML
             I = I1
             While True
                 wReturn = Mid(wHTML, I, 1)
-                If wReturn = " " Then wStr2 = wStr.Replace("<", "</") & ">"
+                If wReturn = " " And wStr2 = "" Then wStr2 = wStr.Replace("<", "</") & ">"
                 If wReturn = ">" Then
                     wStr += wReturn
                     Exit While

@@ -90,4 +90,10 @@ Public Class HelpersTests
         Assert.Equal("", mForms.cForms.Procura_Control(varForm, "txtInterno").Text)
     End Sub
 
+    <Fact>
+    Sub Html_achado_pelo_nome_com_varios_atributos()
+        Assert.Equal("<div name=""main"" class=""c"" tabindex=""1""><span>ana</span></div>",
+                     cHTML.Get_HtmlNodebyId("<p>x</p><div name=""main"" class=""c"" tabindex=""1""><span>Ana</span></div><div>fim</div>", "main"))
+    End Sub
+
 End Class
