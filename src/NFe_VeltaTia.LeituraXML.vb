@@ -13,8 +13,8 @@ Partial Public Class NFe_VeltaTia
     ''' <param name="varPathClienteXML">Se o caminho já estiver no objeto Conector, não precisa ser informado!</param>
     Public Function LeiaXML(Optional varPathClienteXML As String = "") As Boolean
 
-        If varPathClienteXML <> "" Then Conector.Path_DocumentoXML = varPathClienteXML
         If IsNothing(Conector) = True Then CrieNovaEstruturaClasses()
+        If varPathClienteXML <> "" Then Conector.Path_DocumentoXML = varPathClienteXML
 
         Dim docXML As XmlDocument = New XmlDocument()
         Dim nsManager As XmlNamespaceManager = New XmlNamespaceManager(docXML.NameTable)
@@ -243,13 +243,12 @@ Partial Public Class NFe_VeltaTia
             'Pegando dados de pagamento
 
             nModel = docXML.SelectSingleNode(myNodeName & "nfe:NFe/nfe:infNFe/nfe:pag", nsManager)
-            ' Each child of pag is treated as one payment. Its first child is read as the code and
-            ' its last child as the amount, which depends on element order.
-            For Each pgto As System.Xml.XmlElement In nModel
+            ' Each detPag of pag is one payment, with its code in tPag and its amount in vPag.
+            For Each pgto As System.Xml.XmlElement In nModel.SelectNodes("nfe:detPag", nsManager)
 
                 Dim FormaPgto = New NFeFormasPagamentos
-                FormaPgto.Codigo = pgto.FirstChild.InnerText.ToString()
-                FormaPgto.Valor = cFormat.Moeda(pgto.LastChild.InnerText.Replace(".", ","), "")
+                FormaPgto.Codigo = cXML.XML_SelectNode(pgto, "tPag").InnerText.ToString()
+                FormaPgto.Valor = cFormat.Moeda(cXML.XML_SelectNode(pgto, "vPag").InnerText.Replace(".", ","), "")
                 ' A code not listed below leaves _Descricao unset.
                 If FormaPgto.Codigo = "01" Then FormaPgto._Descricao = "Dinheiro"
                 If FormaPgto.Codigo = "02" Then FormaPgto._Descricao = "Cheque"
@@ -279,9 +278,9 @@ Partial Public Class NFe_VeltaTia
     Public Function LeiaCartaC(Optional varPathClienteXML As String = "") As Boolean
         ' Returns False only when the file cannot be loaded or holds no evento element. Other
         ' missing elements raise exceptions.
-        If varPathClienteXML <> "" Then Conector.Path_DocumentoXML = varPathClienteXML
-
         If IsNothing(Conector) = True Then CrieNovaEstruturaClasses()
+
+        If varPathClienteXML <> "" Then Conector.Path_DocumentoXML = varPathClienteXML
 
         Dim docXML As XmlDocument = New XmlDocument()
         Dim nModel As XmlNode = Nothing

@@ -342,7 +342,8 @@ Partial Class NFe_VeltaTia
             End If
         End If
         ' The QR code holds the NFC-e's consultation URL read from the XML. Its PNG path is the PDF
-        ' path lowercased, with every "pdf" in it replaced by "png", directory names included.
+        ' path lowercased, with every "pdf" in it replaced by "png", directory names included. The URL
+        ' is put back afterwards, so a receipt made again holds it too.
         Dim varQRCode As String = Me.PathImagemBarras
         Me.PathImagemBarras = Me.Conector.Path_DocumentoPDF.ToLower.Replace("pdf", "png")
 
@@ -358,6 +359,7 @@ Partial Class NFe_VeltaTia
             varImage.Dispose()
             FileSystem.Kill(PathImagemBarras)
         End If
+        Me.PathImagemBarras = varQRCode
 
 
         ' The tax notice appears only when the value is numeric and above zero. Its Y is 85 below

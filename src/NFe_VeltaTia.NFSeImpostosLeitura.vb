@@ -61,6 +61,10 @@ Partial Public Class NFe_VeltaTia
                 .ValorBaseCalculo += nfsItem.ValorServico
 
                 .ValorTotalISSQN += nfsItem.ISSQNValor
+                .ValorTotalPIS += nfsItem.PisValor
+                .ValorTotalCOFINS += nfsItem.CofinsValor
+                .ValorTotalIR += nfsItem.IRValor
+                .ValorTotalCSLL += nfsItem.CSLLValor
 
                 ' With withholding, ISS moves from net to retained, e.g. 1000.00 at 5% gives 50.00
                 ' retained and 950.00 net.
@@ -118,12 +122,12 @@ Partial Public Class NFe_VeltaTia
     ''' </summary>
     Public Sub LeiaXML_NFSe(Optional varPathClienteXML As String = "")
 
-        If varPathClienteXML <> "" Then
-            Conector.Path_DocumentoXML = varPathClienteXML
-        End If
-
         If IsNothing(Conector) Then
             CrieNovaEstruturaClasses()
+        End If
+
+        If varPathClienteXML <> "" Then
+            Conector.Path_DocumentoXML = varPathClienteXML
         End If
 
         'Abre arquivo e carrega XML
@@ -174,15 +178,15 @@ Partial Public Class NFe_VeltaTia
             Me.NFeEmitente.CNPJ = xNode.SelectSingleNode("PrestadorServico/IdentificacaoPrestador/CpfCnpj").InnerText.ToString
             Me.NFeEmitente.InscricaoMunicipal = xNode.SelectSingleNode("PrestadorServico/IdentificacaoPrestador/InscricaoMunicipal").InnerText.ToString
             Me.NFeEmitente.Nome = xNode.SelectSingleNode("PrestadorServico/RazaoSocial").InnerText.ToString
-            Me.NFeEmitente.NomeFantasia = xNode.SelectSingleNode("PrestadorServico/NomeFantasia").InnerText.ToString
+            Me.NFeEmitente.NomeFantasia = If(xNode.SelectSingleNode("PrestadorServico/NomeFantasia")?.InnerText, "")
             Me.NFeEmitente.End_Rua = xNode.SelectSingleNode("PrestadorServico/Endereco/Endereco").InnerText.ToString
             Me.NFeEmitente.End_Numero = xNode.SelectSingleNode("PrestadorServico/Endereco/Numero").InnerText.ToString
             Me.NFeEmitente.End_Bairro = xNode.SelectSingleNode("PrestadorServico/Endereco/Bairro").InnerText.ToString
             Me.NFeEmitente.CodigoMunicipio = xNode.SelectSingleNode("PrestadorServico/Endereco/CodigoMunicipio").InnerText.ToString
             Me.NFeEmitente.UF = xNode.SelectSingleNode("PrestadorServico/Endereco/Uf").InnerText.ToString
             Me.NFeEmitente.CEP = xNode.SelectSingleNode("PrestadorServico/Endereco/Cep").InnerText.ToString
-            Me.NFeEmitente.Telefone = xNode.SelectSingleNode("PrestadorServico/Contato/Telefone").InnerText.ToString
-            Me.NFeEmitente.E_mail = xNode.SelectSingleNode("PrestadorServico/Contato/Email").InnerText.ToString
+            Me.NFeEmitente.Telefone = If(xNode.SelectSingleNode("PrestadorServico/Contato/Telefone")?.InnerText, "")
+            Me.NFeEmitente.E_mail = If(xNode.SelectSingleNode("PrestadorServico/Contato/Email")?.InnerText, "")
 
 
             'RPS
@@ -192,7 +196,7 @@ Partial Public Class NFe_VeltaTia
 
             'Serviço
             Dim nsItem As New NFeServico
-            nsItem.ValorServico = Convert.ToDouble(xNode.SelectSingleNode("DeclaracaoPrestacaoServico/InfDeclaracaoPrestacaoServico/Servico/Valores/ValorServicos").InnerText.ToString.Replace(".", ","))
+            nsItem.ValorServico = Convert.ToDouble(xNode.SelectSingleNode("DeclaracaoPrestacaoServico/InfDeclaracaoPrestacaoServico/Servico/Valores/ValorServicos").InnerText.ToString, Globalization.CultureInfo.InvariantCulture)
             Me.NFeTotalizador.ValorTotalServicos = xNode.SelectSingleNode("DeclaracaoPrestacaoServico/InfDeclaracaoPrestacaoServico/Servico/Valores/ValorServicos").InnerText.ToString
             Me.NFeTotalizador.ValorTotalNota = Me.NFeTotalizador.ValorTotalServicos
             nsItem.CNAE = xNode.SelectSingleNode("DeclaracaoPrestacaoServico/InfDeclaracaoPrestacaoServico/Servico/CodigoCnae").InnerText.ToString

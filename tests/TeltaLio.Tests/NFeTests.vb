@@ -53,6 +53,11 @@ Public Class NFeTests
         Assert.Equal("10/01/2025|25,00;10/02/2025|25,00", String.Join(";", varNFe.NFeDuplicatas.Select(Function(varD) varD.DataVenc & "|" & varD.ValorDupli)))
         Assert.Equal("Transportes Sul Ltda|ABC1D23|2", varNFe.NFeTransportador.Nome & "|" & varNFe.NFeTransportador.Placa & "|" & varNFe.NFeVolumes(0).qVol)
         Assert.Equal("15|Boleto bancário", varNFe.NFePagamento.ListaPagamentos(0).Codigo & "|" & varNFe.NFePagamento.ListaPagamentos(0)._Descricao)
+
+        ' With no connector, reading makes the parts first.
+        Dim varSem As New NFe_VeltaTia With {.Conector = Nothing}
+        Assert.True(varSem.LeiaXML(IO.Path.Combine(vPasta, "nfe55.xml")))
+        Assert.Equal(Chave55, varSem.NFeIDE.ChaveDocumento)
     End Sub
 
     <Fact>
@@ -133,6 +138,20 @@ Public Class NFeTests
         Next
         Assert.Matches("12\.741 /2012\)\s+1,35", varTexto)
         Assert.Equal(varURL, Decodifica(varNFe.Conector.Path_DocumentoPDF, ZXing.BarcodeFormat.QR_CODE))
+        ' Made again, the receipt keeps the URL in its QR code.
+        For Each varImagem As String In IO.Directory.GetFiles(vPasta, "img*.png")
+            IO.File.Delete(varImagem)
+        Next
+        varNFe.GeraNFCePDF()
+        Assert.Equal(varURL, Decodifica(varNFe.Conector.Path_DocumentoPDF, ZXing.BarcodeFormat.QR_CODE))
+
+        ' A payment with the optional indicator first and a card group last, and the change.
+        IO.File.WriteAllText(IO.Path.Combine(vPasta, "troco.xml"), IO.File.ReadAllText(Amostra("nfce65.xml")).
+            Replace("<detPag><tPag>01</tPag>", "<detPag><indPag>0</indPag><tPag>01</tPag>").
+            Replace("<vPag>3.00</vPag></detPag></pag>", "<vPag>3.00</vPag><card><tpIntegra>2</tpIntegra><tBand>01</tBand></card></detPag><vTroco>0.50</vTroco></pag>"))
+        Dim varTroco As New NFe_VeltaTia
+        Assert.True(varTroco.LeiaXML(IO.Path.Combine(vPasta, "troco.xml")))
+        Assert.Equal("01|5,00;03|3,00", String.Join(";", varTroco.NFePagamento.ListaPagamentos.Select(Function(varP) varP.Codigo & "|" & varP.Valor)))
 
         ' Another casing of .xml keeps the XML, and a nine-digit state registration is printed.
         Dim varMista As NFe_VeltaTia = Leia("nfce65.xml", "mista.Xml")
@@ -174,6 +193,7 @@ Public Class NFeTests
         varCCe.Conector.Path_Conector = vPasta
         IO.File.Copy(Amostra("cce.xml"), IO.Path.Combine(vPasta, "cce.xml"))
         Assert.True(varCCe.LeiaCartaC(IO.Path.Combine(vPasta, "cce.xml")))
+        Assert.True(New NFe_VeltaTia With {.Conector = Nothing}.LeiaCartaC(IO.Path.Combine(vPasta, "cce.xml")))
         Assert.Equal("143240000777777|000000123|001", varCCe.NFeEventos(0).Protocolo & "|" & varCCe.NFeEventos(0).NumeroNFe & "|" & varCCe.NFeEventos(0).Serie)
         Dim varModeloCCe As String = IO.Path.Combine(vPasta, "cce-modelo.pdf")
         IO.File.Copy(IO.Path.Combine(App_Path(), "Modelos", "CCe.pdf"), varModeloCCe)
@@ -200,6 +220,13 @@ Public Class NFeTests
         For Each varEsperado As String In {"RPS número 31", "Comercial Pampa SA", "Desenvolvimento de sistema de vendas", "1000,00", "980,00"}
             Assert.Contains(varEsperado, varTexto)
         Next
+
+        ' With no connector, under a dot-decimal format, and a provider without trade name or contact.
+        IO.File.WriteAllText(IO.Path.Combine(vPasta, "curta.xml"), System.Text.RegularExpressions.Regex.Replace(IO.File.ReadAllText(Amostra("nfse.xml")), "<NomeFantasia>.*?</NomeFantasia>|<Contato>.*?</Contato>", ""))
+        Threading.Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
+        Dim varCurta As New NFe_VeltaTia With {.Conector = Nothing}
+        varCurta.LeiaXML_NFSe(IO.Path.Combine(vPasta, "curta.xml"))
+        Assert.Equal("1000|Comercial Pampa SA|", varCurta.NFeServicos(0).ValorServico & "|" & varCurta.NFeDestinatario.Nome & "|" & varCurta.NFeEmitente.Telefone)
     End Sub
 
     <Fact>
@@ -209,10 +236,13 @@ Public Class NFeTests
         varNFSe.NFeIDE.RPSNumero = "32"
         varNFSe.NFeEmitente.ISSQNPercentual = 3
         varNFSe.NFeDestinatario.CPF = "45.997.418/0001-53"
-        varNFSe.NFeServicos.Add(New NFeServico With {.ValorServico = 1800})
-        varNFSe.NFeServicos.Add(New NFeServico With {.ValorServico = 650})
+        varNFSe.NFeDestinatario.IRPorcentagem = 1.5
+        varNFSe.NFeEmitente.CSLLPorcentagem = 1
+        varNFSe.NFeServicos.Add(New NFeServico With {.ValorServico = 1800, .PisPorcentagem = 1, .CofinsPorcentagem = 3})
+        varNFSe.NFeServicos.Add(New NFeServico With {.ValorServico = 650, .PisPorcentagem = 1, .CofinsPorcentagem = 3})
         Assert.True(varNFSe.GeraXML_NFSe())
-        Assert.Equal("73.50", XDocument.Load(IO.Path.Combine(vPasta, "Entrada", "PNXmls", "Transmissao", "NFSe-000032.xml"))...<ValISS>.Value)
+        Dim varXML As XDocument = XDocument.Load(IO.Path.Combine(vPasta, "Entrada", "PNXmls", "Transmissao", "NFSe-000032.xml"))
+        Assert.Equal("73.50|24.50|73.50|36.75|24.50", String.Join("|", varXML...<ValISS>.Value, varXML...<ValPIS>.Value, varXML...<ValCOFINS>.Value, varXML...<ValIR>.Value, varXML...<ValCSLL>.Value))
     End Sub
 
     <Fact>
