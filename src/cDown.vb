@@ -138,7 +138,7 @@ Public Class cDown
         Downloaded()
     End Sub
     Sub FTP_Upload()
-        UploadFile("c:\DSC05192.JPG", "ftp://203.0.113.10/DSC05192.JPG", "ftpuser01", "<FTP_PASSWORD>")
+        UploadFile("c:\DSC05192.JPG", "ftp://203.0.113.10/DSC05192.JPG", ConfigGet(App_Path() & "\Veltatia.ini", "FTP", "Usuario", ""), ConfigGet(App_Path() & "\Veltatia.ini", "FTP", "Senha", ""))
     End Sub
     Public Sub UploadFile(_FileName As String, _UploadPath As String,
   _FTPUser As String, _FTPPass As String)
