@@ -247,8 +247,8 @@ Partial Public Class NFe_VeltaTia
             For Each pgto As System.Xml.XmlElement In nModel.SelectNodes("nfe:detPag", nsManager)
 
                 Dim FormaPgto = New NFeFormasPagamentos
-                FormaPgto.Codigo = cXML.XML_SelectNode(pgto, "tPag").InnerText.ToString()
-                FormaPgto.Valor = cFormat.Moeda(cXML.XML_SelectNode(pgto, "vPag").InnerText.Replace(".", ","), "")
+                FormaPgto.Codigo = pgto("tPag").InnerText
+                FormaPgto.Valor = cFormat.Moeda(pgto("vPag").InnerText.Replace(".", ","), "")
                 ' A code not listed below leaves _Descricao unset.
                 If FormaPgto.Codigo = "01" Then FormaPgto._Descricao = "Dinheiro"
                 If FormaPgto.Codigo = "02" Then FormaPgto._Descricao = "Cheque"
