@@ -62,9 +62,10 @@ Module Program
             varLidos += varN
         Loop
         Dim varResposta As Resposta = Roteia(varPartes(0), If(varPartes.Length > 1, varPartes(1), ""), Encoding.UTF8.GetString(varCorpo, 0, varLidos), varBase)
+        ' Mono takes a proxy's Proxy-Connection, not Connection, so both say close: else it may reuse the closed socket.
         Dim varTopo As Byte() = Encoding.ASCII.GetBytes("HTTP/1.1 " & varResposta.Status & vbCrLf &
             "Content-Type: " & varResposta.Tipo & vbCrLf & "Content-Length: " & varResposta.Corpo.Length & vbCrLf &
-            "Connection: close" & vbCrLf & vbCrLf)
+            "Connection: close" & vbCrLf & "Proxy-Connection: close" & vbCrLf & vbCrLf)
         varStream.Write(varTopo, 0, varTopo.Length)
         varStream.Write(varResposta.Corpo, 0, varResposta.Corpo.Length)
     End Sub
